@@ -1,0 +1,4 @@
+Public Class frmImportaFile
+    Inherits System.Windows.Forms.Form
+
+End Class

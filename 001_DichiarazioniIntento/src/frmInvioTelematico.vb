@@ -1,0 +1,4 @@
+Public Class frmInvioTelematico
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+' Stand-in for the Chilkat CSV component, handing the parsing on to CsvHelper: fields separated by
+' ";" or ",", quoted fields allowed. Only the members that frmImportaCSV calls.
+Imports System.Globalization
+Imports System.IO
+Imports CsvHelper
+Imports CsvHelper.Configuration
+
+Public Class Csv
+
+    Private Righe As New List(Of String())
+    Private Colonne As Integer
+
+    ''' <summary>When True the first row holds the column names and is not counted.</summary>
+    Public Property HasColumnNames As Boolean
+
+    Public Property LastErrorText As String = ""
+
+    Public Function LoadFile(ByVal Percorso As String) As Boolean
+        Righe.Clear()
+        LastErrorText = ""
+        Try
+            Dim Impostazioni As New CsvConfiguration(CultureInfo.InvariantCulture) With {
+                .HasHeaderRecord = False, .DetectDelimiter = True, .DetectDelimiterValues = New String() {";", ","}, .BadDataFound = Nothing, .MissingFieldFound = Nothing}
+            Using Lettore As New StreamReader(Percorso), Parser As New CsvParser(Lettore, Impostazioni)
+                While Parser.Read()
+                    Righe.Add(Parser.Record)
+                End While
+            End Using
+            Colonne = If(Righe.Count = 0, 0, Righe(0).Length)
+            If HasColumnNames AndAlso Righe.Count > 0 Then Righe.RemoveAt(0)
+            Return True
+        Catch ex As Exception
+            LastErrorText = ex.Message
+            Return False
+        End Try
+    End Function
+
+    Public ReadOnly Property NumRows As Integer
+        Get
+            Return Righe.Count
+        End Get
+    End Property
+
+    ''' <summary>The number of fields of the file's first row.</summary>
+    Public ReadOnly Property NumColumns As Integer
+        Get
+            Return Colonne
+        End Get
+    End Property
+
+    Public Function GetCell(ByVal Riga As Integer, ByVal Colonna As Integer) As String
+        If Riga < 0 OrElse Riga >= Righe.Count OrElse Colonna < 0 OrElse Colonna >= Righe(Riga).Length Then Return ""
+        Return Righe(Riga)(Colonna)
+    End Function
+
+End Class
