@@ -31,10 +31,15 @@ Public Module basModulo
         Return UCase(Trim("" & Testo)) = "X"
     End Function
 
-    ''' <summary>Hands a document or a web address to the system's opener.</summary>
+    ''' <summary>Hands a document or a web address to the system's opener (xdg-open on Linux).</summary>
     Public Sub ApriLink(ByVal Link As String)
         Try
-            Process.Start(Link)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                If Not Link.Contains("://") Then Link = Link.Replace("\"c, "/"c)
+                Process.Start("xdg-open", """" & Link & """")
+            Else
+                Process.Start(Link)
+            End If
         Catch ex As Exception
             MsgBox("Impossibile aprire " & Link & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
         End Try
