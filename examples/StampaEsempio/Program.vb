@@ -9,6 +9,7 @@ Module Program
             Console.WriteLine("Uso: StampaEsempio <database> <ID dichiarazione> <codice azienda> <cartella>")
             Return 2
         End If
+        ' A try of the library alone: the program itself prints only past its licence check (VersioneDemo).
         Dim Connessione = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Argomenti(0)
 
         ' The file is named after the recipient's code, or "Dogana" for customs, as frmSceltaModello does.
