@@ -1,0 +1,134 @@
+Imports System.IO
+
+''' <summary>The telematic file: creating it (frmInvioTelematico) and importing it (frmImportaFile).</summary>
+Public Class TelematicoTests
+
+    ' Two companies, each with an unsent declaration; every field holds a value, the flags are all
+    ' set in the first declaration and all clear in the second.
+    Private Shared Sub DueDichiarazioni()
+        Base.Execute("INSERT INTO AB_AZIENDE VALUES ('1', '01234567897', '01234567897', 0, 'BIANCHI', 'LUCA', 'ALFA SRL', 'TORINO', 'TO', '02/02/1970', 'M', '011123456', 'alfa@example.it', 'RSSMRA80A01H501U', '1', 'ROSSI', 'MARIO', 'M', '01/01/1980', 'ROMA', 'RM', '12345678903', 'VRDLGU70B02F205X', 1)")
+        Base.Execute("INSERT INTO AB_AZIENDE VALUES ('2', 'BNCNNA75C41F205Z', '09876543210', 1, 'BIANCHI', 'ANNA', 'ANNA BIANCHI', 'MILANO', 'MI', '01/03/1975', 'F', '02765432', 'anna@example.it', 'NRELSU60D45L219K', '2', 'NERI', 'ELISA', 'F', '05/04/1960', 'TORINO', 'TO', '', 'VRDLGU70B02F205X', 0)")
+        Base.Execute("INSERT INTO AB_MODELLO VALUES (1, '1', '7', 2016, '2016-05-13', 1, '1', '14/05/2016', 0, 1, '16051312345678901', '000001', 1, '15/05/2016', 'MARIO ROSSI', 'LUIGI VERDI', 1, 1, '2016', 'materie prime', 1234.56, 0.01, '01/01/2016', '31/12/2016', 1, '09876543210', '09876543210', 'GIALLI', 'PAOLO', 'BETA SPA', 'M', '1', 1, 1, 1, 1, 1, 1, 1)")
+        Base.Execute("INSERT INTO AB_MODELLO VALUES (2, '2', '8', 2016, '2016-06-01', 0, '2', '', 0, 0, '', '', 0, '', '', '', 0, 0, '2016', 'servizi', 99999999.99, 500, '', '', 0, 'GLLPLA70A01F205Y', '', 'GIALLI', 'PAOLA', '', 'F', '2', 0, 0, 0, 0, 0, 0, 0)")
+    End Sub
+
+    ' Answers a file dialog (under Mono a form of its own) as the user does: the path typed in its
+    ' file name box, then its Open or Save button.
+    Private Shared Function Scegli(Percorso As String) As Action(Of Form)
+        Return Sub(Finestra As Form)
+                   Controlli(Finestra).OfType(Of ComboBox)().First(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown).Text = Percorso
+                   CType(Finestra.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Function Controlli(Padre As Control) As List(Of Control)
+        Dim Tutti As New List(Of Control)
+        For Each Figlio As Control In Padre.Controls
+            Tutti.Add(Figlio)
+            Tutti.AddRange(Controlli(Figlio))
+        Next
+        Return Tutti
+    End Function
+
+    ' Every row of the query in the database FileDb, as "field=value".
+    Private Shared Function Righe(FileDb As String, Sql As String) As List(Of String)
+        Dim Valori As New List(Of String)
+        Using Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & FileDb), Cmd As Mono.Data.Sqlite.SqliteCommand = Cn.CreateCommand()
+            Cn.Open()
+            Cmd.CommandText = Sql
+            Using R = Cmd.ExecuteReader()
+                While R.Read()
+                    For i As Integer = 0 To R.FieldCount - 1
+                        Valori.Add(R.GetName(i) & "=" & Convert.ToString(R(i), Globalization.CultureInfo.InvariantCulture))
+                    Next
+                End While
+            End Using
+        End Using
+        Return Valori
+    End Function
+
+    <Fact>
+    Public Sub CreaFile_ScriveLeDichiarazioniSpuntateELeSegnaInviate()
+        Dim FileDb As String = NuovoArchivio()
+        DueDichiarazioni()
+        Dim Percorso As String = Path.Combine(Path.GetDirectoryName(FileDb), "invio.txt")
+        Dim Invio As New frmInvioTelematico
+        Invio.Show()
+        Application.DoEvents()
+        Assert.Equal(2, Invio.rptcLista.RowCount)
+        Rispondi(MsgBoxResult.Ok)
+        Invio.cmdCreaFile.PerformClick()
+        Assert.False(File.Exists(Percorso))
+        Invio.rptcLista.GetRow(0).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
+        Invio.rptcLista.GetRow(1).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
+        Rispondi(Scegli(Percorso), MsgBoxResult.Ok)
+        Invio.cmdCreaFile.PerformClick()
+        Dim Testo As String = File.ReadAllText(Percorso)
+        Assert.EndsWith(vbCrLf, Testo)
+        Dim Record() As String = Split(Testo.Substring(0, Testo.Length - 2), vbCrLf)
+        Assert.Equal({"A", "B", "B", "Z"}, Record.Select(Function(R) Left(R, 1)))
+        Assert.All(Record, Sub(R) Assert.Equal(LunghezzaRecord, R.Length))
+        Assert.Equal("01234567897", Mid(Record(1), 2, 16).Trim())
+        Assert.Equal("000000002", Mid(Record(3), 7, 9))
+        Assert.Equal(2L, Valore("SELECT COUNT(*) AS N FROM AB_MODELLO WHERE INVIATO = 1", "N"))
+        Assert.Equal(0, Invio.rptcLista.RowCount)
+        Assert.Empty(Imprevisti)
+        Invio.Close()
+        Assert.True(DichiarazioniIntento.My.MyProject.Forms.frmInputAzienda.Visible)
+        DichiarazioniIntento.My.MyProject.Forms.frmInputAzienda.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ImportaFile_RestituisceAziendeEDichiarazioniConTuttiICampi()
+        Dim Prima As String = NuovoArchivio()
+        DueDichiarazioni()
+        Base.Execute("UPDATE AB_MODELLO SET INVIATO = 1")
+        Dim Percorso As String = Path.Combine(Path.GetDirectoryName(Prima), "invio.txt")
+        ScriviFileTelematico(Percorso, New List(Of Long) From {1, 2})
+        Dim Dopo As String = NuovoArchivio()
+        Dim Importa As New frmImportaFile
+        Importa.Show()
+        Rispondi(Scegli(Percorso), MsgBoxResult.Ok)
+        Importa.cmdImporta.PerformClick()
+        Assert.Equal({"Apri file telematico", Importa.Text}, Titoli)
+        For Each Sql As String In {"SELECT * FROM AB_AZIENDE ORDER BY CodiceAz", "SELECT * FROM AB_MODELLO ORDER BY ID"}
+            Assert.Equal(Righe(Prima, Sql), Righe(Dopo, Sql))
+        Next
+        ' Read again, the companies are found by their fiscal code and only the declarations are added.
+        Rispondi(Scegli(Percorso), MsgBoxResult.Ok)
+        Importa.cmdImporta.PerformClick()
+        Assert.Equal(2L, Valore("SELECT COUNT(*) AS N FROM AB_AZIENDE", "N"))
+        Assert.Equal(2L, Valore("SELECT COUNT(*) AS N FROM AB_MODELLO WHERE CodiceAz = '2'", "N"))
+        Assert.Empty(Imprevisti)
+        Importa.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ImportaFile_UnFileDiversoVieneRifiutatoSenzaAggiungereNulla()
+        Dim FileDb As String = NuovoArchivio()
+        DueDichiarazioni()
+        Dim Cartella As String = Path.GetDirectoryName(FileDb)
+        ScriviFileTelematico(Path.Combine(Cartella, "buono.txt"), New List(Of Long) From {1, 2})
+        Dim Buono() As String = File.ReadAllLines(Path.Combine(Cartella, "buono.txt"))
+        Dim Importo = Tracciato.First(Function(C) C.Campo = "IMPOPERAZIONE")
+        Dim Guasti As New List(Of String) From {
+            "CF;COGNOME;NOME" & vbCrLf & "RSSMRA80A01H501U;ROSSI;MARIO" & vbCrLf,
+            String.Join(vbCrLf, Buono(0), Buono(1), Buono(2).Remove(Importo.Inizio - 1, 1).Insert(Importo.Inizio - 1, "X"), Buono(3)) & vbCrLf,
+            String.Join(vbCrLf, Buono(0), Buono(1), Buono(3)) & vbCrLf}
+        NuovoArchivio()
+        Dim Importa As New frmImportaFile
+        Importa.Show()
+        For i As Integer = 0 To Guasti.Count - 1
+            Dim Percorso As String = Path.Combine(Cartella, "guasto" & i & ".txt")
+            File.WriteAllText(Percorso, Guasti(i))
+            Rispondi(Scegli(Percorso), MsgBoxResult.Ok)
+            Importa.cmdImporta.PerformClick()
+        Next
+        Assert.Equal(Enumerable.Repeat({"Apri file telematico", Importa.Text}, 3).SelectMany(Function(T) T), Titoli)
+        Assert.Equal(0L, Valore("SELECT COUNT(*) AS N FROM AB_AZIENDE", "N"))
+        Assert.Equal(0L, Valore("SELECT COUNT(*) AS N FROM AB_MODELLO", "N"))
+        Assert.Empty(Imprevisti)
+        Importa.Dispose()
+    End Sub
+
+End Class
