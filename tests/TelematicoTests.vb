@@ -83,22 +83,27 @@ Public Class TelematicoTests
         Dim Prima As String = NuovoArchivio()
         DueDichiarazioni()
         Base.Execute("UPDATE AB_MODELLO SET INVIATO = 1")
-        Dim Percorso As String = Path.Combine(Path.GetDirectoryName(Prima), "invio.txt")
-        ScriviFileTelematico(Percorso, New List(Of Long) From {1, 2})
+        Dim DueAziende As String = Path.Combine(Path.GetDirectoryName(Prima), "invio.txt")
+        ScriviFileTelematico(DueAziende, New List(Of Long) From {1, 2})
+        ' The second declaration moved to the first company, in a file of its own.
+        Base.Execute("UPDATE AB_MODELLO SET CodiceAz = '1' WHERE ID = 2")
+        Dim Seconda As String = Path.Combine(Path.GetDirectoryName(Prima), "seconda.txt")
+        ScriviFileTelematico(Seconda, New List(Of Long) From {2})
         Dim Dopo As String = NuovoArchivio()
         Dim Importa As New frmImportaFile
         Importa.Show()
-        Rispondi(Scegli(Percorso), MsgBoxResult.Ok)
+        ' Unregistered, the second company of the first file is refused by the licence check.
+        Rispondi(Scegli(DueAziende), MsgBoxResult.Ok, MsgBoxResult.Ok)
         Importa.cmdImporta.PerformClick()
-        Assert.Equal({"Apri file telematico", Importa.Text}, Titoli)
-        For Each Sql As String In {"SELECT * FROM AB_AZIENDE ORDER BY CodiceAz", "SELECT * FROM AB_MODELLO ORDER BY ID"}
+        Assert.Equal({"Apri file telematico", "Versione dimostrativa", Importa.Text}, Titoli)
+        Assert.Equal(1L, Valore("SELECT COUNT(*) AS N FROM AB_AZIENDE", "N"))
+        ' The first company is found again by its fiscal code and gets the second declaration.
+        Rispondi(Scegli(Seconda), MsgBoxResult.Ok)
+        Importa.cmdImporta.PerformClick()
+        For Each Sql As String In {"SELECT * FROM AB_AZIENDE WHERE CodiceAz = '1'", "SELECT * FROM AB_MODELLO ORDER BY ID"}
             Assert.Equal(Righe(Prima, Sql), Righe(Dopo, Sql))
         Next
-        ' Read again, the companies are found by their fiscal code and only the declarations are added.
-        Rispondi(Scegli(Percorso), MsgBoxResult.Ok)
-        Importa.cmdImporta.PerformClick()
-        Assert.Equal(2L, Valore("SELECT COUNT(*) AS N FROM AB_AZIENDE", "N"))
-        Assert.Equal(2L, Valore("SELECT COUNT(*) AS N FROM AB_MODELLO WHERE CodiceAz = '2'", "N"))
+        Assert.Equal(1L, Valore("SELECT COUNT(*) AS N FROM AB_AZIENDE", "N"))
         Assert.Empty(Imprevisti)
         Importa.Dispose()
     End Sub

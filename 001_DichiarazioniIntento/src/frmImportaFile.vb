@@ -8,6 +8,7 @@ Public Class frmImportaFile
         On Error GoTo errore
         Dim Motivo As String = ""
         Dim rs As New ADODB.Recordset
+        Dim Scartate As Integer = 0
 
         OpenFileDialogTelematico.FileName = ""
         If OpenFileDialogTelematico.ShowDialog() = DialogResult.Cancel Then Exit Sub
@@ -27,6 +28,11 @@ Public Class frmImportaFile
             CodAnaAzienda = If(rs.EOF, "", rs.Fields("CodiceAz").Value)
             rs.Close()
             If CodAnaAzienda = "" Then
+                ' A further company needs the licence check of Crea Nuova Azienda.
+                rs.Open("SELECT CodiceAz FROM AB_AZIENDE", Base, 1, 1)
+                Dim AltreAziende As Boolean = Not rs.EOF
+                rs.Close()
+                If AltreAziende AndAlso VersioneMultiaziendale() = False Then Scartate += 1 : Continue For
                 SalvaAB_AZIENDE(D("CF"), D("PIVA"), D("Persona"), D("COGNOME"), D("NOME"), D("DENOMINAZIONE"), D("COMUNENASCITA"), D("PRNASCITA"), D("DATANASCITA"), D("SESSO"), D("TEL"), D("EMAIL"), D("RCF"), D("RCODICECARICA"), D("RCOGNOME"), D("RNOME"), D("RSESSO"), D("RDATANASCITA"), D("RCOMUNENASCITA"), D("RPRNASCITA"), D("RCFSOC"), D("INTCF"), D("ABACO"), "")
             End If
 
@@ -41,7 +47,7 @@ Public Class frmImportaFile
             rs.Close()
         Next
         Cursor.Current = Cursors.Default
-        MsgBox("Dichiarazioni importate: " & Dichiarazioni.Count & ".", MsgBoxStyle.Information, Me.Text)
+        MsgBox("Dichiarazioni importate: " & Dichiarazioni.Count - Scartate & ".", MsgBoxStyle.Information, Me.Text)
         Me.DialogResult = DialogResult.OK
         Exit Sub
 errore:
