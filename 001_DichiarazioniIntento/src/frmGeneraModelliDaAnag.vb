@@ -32,7 +32,7 @@ Public Class frmGeneraModelliDaAnag
         sSQL = "SELECT * FROM ANA_DESTINATARI ORDER BY DESTCF"
         rsAna = New ADODB.Recordset
         rsAna.Open(sSQL, basModulo.Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
-        adoDAAna.Fill(adoWAna, rsAna, "ANA_DESTINATARI")
+        adoWAna.Tables.Add(rsAna.ToDataTable("ANA_DESTINATARI"))
         rptcListaAna.SetDataBinding(adoWAna, "ANA_DESTINATARI")
         ' The first row is selected only when the grid has rows.
         If rptcListaAna.RowCount > 0 Then rptcListaAna.Row = 0

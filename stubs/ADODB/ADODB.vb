@@ -137,6 +137,13 @@ Public Class Recordset
         End Get
     End Property
 
+    ''' <summary>The rows read, as a DataTable: what OleDbDataAdapter.Fill makes of a recordset, which Mono lacks.</summary>
+    Public Function ToDataTable(TableName As String) As System.Data.DataTable
+        ToDataTable = New System.Data.DataTable(TableName)
+        For Each n In Names : ToDataTable.Columns.Add(n, GetType(Object)) : Next
+        For Each r In Rows : ToDataTable.Rows.Add(r) : Next
+    End Function
+
     Public Sub MoveNext()
         Pos += 1 : Edit = Nothing
     End Sub

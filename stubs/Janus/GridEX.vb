@@ -351,7 +351,6 @@ Namespace Janus.Windows.GridEX
         Public Property ColumnSetHeaders As InheritableBoolean
         Public Property DynamicFiltering As Boolean
         Public Property EnterKeyBehavior As EnterKeyBehavior
-        Public Property FilterMode As FilterMode
         Public Property FilterRowButtonStyle As FilterRowButtonStyle
         Public Property FilterRowUpdateMode As FilterRowUpdateMode
         Public Property GroupByBoxVisible As Boolean
@@ -521,9 +520,66 @@ Namespace Janus.Windows.GridEX
             Dim f = RootTable.FilterCondition
             CurrentCell = Nothing
             For i = 0 To Rows.Count - 1
-                Rows(i).Visible = f Is Nothing OrElse f.Evaluate(Rows(i))
+                Dim r = Rows(i)
+                r.Visible = (f Is Nothing OrElse f.Evaluate(r)) AndAlso filterBoxes.All(Function(b) Convert.ToString(r.Cells(b.Key.Index).Value).IndexOf(b.Value.Text, StringComparison.CurrentCultureIgnoreCase) >= 0)
             Next
             Row = 0
+        End Sub
+
+        Private mode As FilterMode
+        Private ReadOnly filterBoxes As New Dictionary(Of DataGridViewColumn, TextBox)
+
+        ''' <summary>Other than None, shows a filter row: a box under each text column's header. A row
+        ''' is shown only when each column's text contains its box's text (case aside).</summary>
+        Public Property FilterMode As FilterMode
+            Get
+                Return mode
+            End Get
+            Set(value As FilterMode)
+                mode = value
+                For Each b In filterBoxes.Values
+                    b.Dispose()
+                Next
+                filterBoxes.Clear()
+                ColumnHeadersHeightSizeMode = If(value = FilterMode.None, DataGridViewColumnHeadersHeightSizeMode.AutoSize, DataGridViewColumnHeadersHeightSizeMode.DisableResizing)
+                If value <> FilterMode.None Then
+                    ColumnHeadersHeight = 2 * Font.Height + 14
+                    For Each c As DataGridViewColumn In Columns
+                        If Not c.Visible OrElse TypeOf c IsNot DataGridViewTextBoxColumn Then Continue For
+                        filterBoxes.Add(c, New TextBox())
+                        AddHandler filterBoxes(c).TextChanged, Sub() ApplyFilter()
+                        Controls.Add(filterBoxes(c))
+                    Next
+                    PlaceFilterBoxes()
+                End If
+                ApplyFilter()
+            End Set
+        End Property
+
+        Private Sub PlaceFilterBoxes()
+            For Each b In filterBoxes
+                Dim r = GetColumnDisplayRectangle(b.Key.Index, False)
+                b.Value.SetBounds(r.X, ColumnHeadersHeight - b.Value.Height - 2, r.Width, b.Value.Height)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnColumnWidthChanged(e As DataGridViewColumnEventArgs)
+            MyBase.OnColumnWidthChanged(e)
+            PlaceFilterBoxes()
+        End Sub
+
+        Protected Overrides Sub OnScroll(e As ScrollEventArgs)
+            MyBase.OnScroll(e)
+            PlaceFilterBoxes()
+        End Sub
+
+        ''' <summary>With the filter row, header captions are written at the top of their cells.</summary>
+        Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
+            MyBase.OnCellPainting(e)
+            If e.RowIndex >= 0 OrElse e.ColumnIndex < 0 OrElse filterBoxes.Count = 0 Then Return
+            e.PaintBackground(e.ClipBounds, False)
+            TextRenderer.DrawText(e.Graphics, Convert.ToString(e.Value), e.CellStyle.Font, e.CellBounds.Location + New Size(2, 3), e.CellStyle.ForeColor)
+            e.Handled = True
         End Sub
 
         Protected Overrides Sub OnCellDoubleClick(e As DataGridViewCellEventArgs)
