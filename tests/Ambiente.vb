@@ -67,27 +67,28 @@ Public Module Ambiente
     End Sub
 
     Private Sub Rispondi_Tick(sender As Object, e As EventArgs)
-        For Each Finestra As Form In Application.OpenForms
-            If Finestra.Modal AndAlso Finestra.Visible Then
-                If Risposte.Count = 0 Then
-                    Attesa += 1
-                    If Attesa < 75 Then Exit Sub
-                    Imprevisti.Add(Finestra.Text)
-                    Finestra.DialogResult = DialogResult.Cancel
-                    Attesa = 0
-                    Exit Sub
-                End If
-                Attesa = 0
-                Titoli.Add(Finestra.Text)
-                Dim Azione As Object = Risposte.Dequeue()
-                If TypeOf Azione Is Action(Of Form) Then
-                    CType(Azione, Action(Of Form))(Finestra)
-                Else
-                    Finestra.DialogResult = CType(Azione, DialogResult)
-                End If
-                Exit Sub
-            End If
+        ' The last modal form opened is the one on top.
+        Dim Finestra As Form = Nothing
+        For Each Aperta As Form In Application.OpenForms
+            If Aperta.Modal AndAlso Aperta.Visible Then Finestra = Aperta
         Next
+        If Finestra Is Nothing Then Exit Sub
+        If Risposte.Count = 0 Then
+            Attesa += 1
+            If Attesa < 75 Then Exit Sub
+            Imprevisti.Add(Finestra.Text)
+            Finestra.DialogResult = DialogResult.Cancel
+            Attesa = 0
+            Exit Sub
+        End If
+        Attesa = 0
+        Titoli.Add(Finestra.Text)
+        Dim Azione As Object = Risposte.Dequeue()
+        If TypeOf Azione Is Action(Of Form) Then
+            CType(Azione, Action(Of Form))(Finestra)
+        Else
+            Finestra.DialogResult = CType(Azione, DialogResult)
+        End If
     End Sub
 
     ''' <summary>True when every queued answer was given.</summary>

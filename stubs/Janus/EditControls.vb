@@ -25,7 +25,7 @@ Namespace Janus.Windows.Common
     ''' <summary>Shows a settings' header text as the control's tool tip.</summary>
     Public Class JanusSuperTip
         Inherits Component
-        Private ReadOnly tip As New ToolTip()
+        Private ReadOnly tip As New ToolTip() With {.ShowAlways = True}
         Public Sub New()
         End Sub
         Public Sub New(container As IContainer)
@@ -60,7 +60,7 @@ Namespace Janus.Windows.EditControls
 
     Public Class UIButton
         Inherits Button
-        Private ReadOnly tip As New ToolTip()
+        Private ReadOnly tip As New ToolTip() With {.ShowAlways = True}
         Private tipText As String
         Public Sub New()
             TextImageRelation = TextImageRelation.ImageBeforeText
@@ -229,6 +229,17 @@ Namespace Janus.Windows.GridEX.EditControls
             End Get
             Set(value As String)
                 MyBase.Text = value
+            End Set
+        End Property
+        ''' <summary>Text typed before the mask is set is kept (Mono's MaskedTextBox drops it).</summary>
+        Public Shadows Property Mask As String
+            Get
+                Return MyBase.Mask
+            End Get
+            Set(value As String)
+                Dim t = Text
+                MyBase.Mask = value
+                If t <> "" Then MyBase.Text = t
             End Set
         End Property
     End Class

@@ -437,7 +437,7 @@ Namespace Janus.Windows.UI.CommandBars
                 item = New ToolStripMenuItem()
             End If
             item.Text = If(c.Text, def.Text)
-            item.ToolTipText = If(c.ToolTipText, If(def.ToolTipText, item.Text))
+            item.ToolTipText = If(c.ToolTipText, def.ToolTipText)
             Dim index = If(c.ImageIndex >= 0, c.ImageIndex, def.ImageIndex)
             Dim images = If(CommandManager Is Nothing, Nothing, CommandManager.ImageList)
             If images IsNot Nothing AndAlso index >= 0 AndAlso index < images.Images.Count Then item.Image = images.Images(index)
