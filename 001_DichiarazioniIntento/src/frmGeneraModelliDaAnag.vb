@@ -32,7 +32,14 @@ Public Class frmGeneraModelliDaAnag
         sSQL = "SELECT * FROM ANA_DESTINATARI ORDER BY DESTCF"
         rsAna = New ADODB.Recordset
         rsAna.Open(sSQL, basModulo.Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
-        adoWAna.Tables.Add(rsAna.ToDataTable("ANA_DESTINATARI"))
+        ' OleDbDataAdapter.Fill(DataSet, recordset, table) is missing under Mono: the table is filled field by field.
+        Dim TabellaAna As DataTable = adoWAna.Tables.Add("ANA_DESTINATARI")
+        For i As Integer = 0 To rsAna.Fields.Count - 1 : TabellaAna.Columns.Add(rsAna.Fields(i).Name, GetType(Object)) : Next
+        Do While Not rsAna.EOF
+            Dim RigaAna As DataRow = TabellaAna.Rows.Add()
+            For i As Integer = 0 To rsAna.Fields.Count - 1 : RigaAna(i) = rsAna.Fields(i).Value : Next
+            rsAna.MoveNext()
+        Loop
         rptcListaAna.SetDataBinding(adoWAna, "ANA_DESTINATARI")
         ' The first row is selected only when the grid has rows.
         If rptcListaAna.RowCount > 0 Then rptcListaAna.Row = 0

@@ -81,7 +81,8 @@ End Class
 ''' <summary>All rows are read when opened. Edits are written by Update to the table named after FROM.</summary>
 Public Class Recordset
     Private Con As Connection, Sql As String, Pos As Integer
-    Private ReadOnly Names As New List(Of String), Rows As New List(Of Object())
+    Friend ReadOnly Names As New List(Of String)
+    Private ReadOnly Rows As New List(Of Object())
     Private Edit As Object(), Orig As Object()
     Private ReadOnly Dirty As New List(Of Integer)
     Private Table As String, Types As Dictionary(Of String, String), Keys As List(Of String)
@@ -136,13 +137,6 @@ Public Class Recordset
             Return Rows.Count
         End Get
     End Property
-
-    ''' <summary>The rows read, as a DataTable: what OleDbDataAdapter.Fill makes of a recordset, which Mono lacks.</summary>
-    Public Function ToDataTable(TableName As String) As System.Data.DataTable
-        ToDataTable = New System.Data.DataTable(TableName)
-        For Each n In Names : ToDataTable.Columns.Add(n, GetType(Object)) : Next
-        For Each r In Rows : ToDataTable.Rows.Add(r) : Next
-    End Function
 
     Public Sub MoveNext()
         Pos += 1 : Edit = Nothing
@@ -247,10 +241,16 @@ Public Class Fields
         Me.Rs = rs
     End Sub
 
-    ''' <summary>The field of that name in any case; with duplicate names (a join) the first.</summary>
+    Public ReadOnly Property Count As Integer
+        Get
+            Return Rs.Names.Count
+        End Get
+    End Property
+
+    ''' <summary>The field at that position, or of that name in any case; with duplicate names (a join) the first.</summary>
     Default Public ReadOnly Property Item(Index As Object) As Field
         Get
-            Return New Field(Rs, Rs.IndexOf(CStr(Index)))
+            Return New Field(Rs, If(TypeOf Index Is String, Rs.IndexOf(CStr(Index)), CInt(Index)))
         End Get
     End Property
 End Class
@@ -261,6 +261,12 @@ Public Class Field
     Friend Sub New(rs As Recordset, index As Integer)
         Me.Rs = rs : Me.Index = index
     End Sub
+
+    Public ReadOnly Property Name As String
+        Get
+            Return Rs.Names(Index)
+        End Get
+    End Property
 
     Public Property Value As Object
         Get
