@@ -87,6 +87,33 @@ Public Class frmInputAziendaTests
     End Sub
 
     <Fact>
+    Public Sub IstruzioniEHelp_PassanoPdfEIndirizzoAllApritoreDiSistema()
+        Dim FileDb As String = NuovoArchivio()
+        ' A stand-in xdg-open, first on the PATH, writes down what it is handed.
+        Dim Cartella As String = IO.Path.Combine(IO.Path.GetDirectoryName(FileDb), "bin")
+        IO.Directory.CreateDirectory(Cartella)
+        Dim Registro As String = IO.Path.Combine(Cartella, "aperti.txt")
+        IO.File.WriteAllText(IO.Path.Combine(Cartella, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & Registro & "'" & vbLf)
+        Process.Start("chmod", "+x """ & IO.Path.Combine(Cartella, "xdg-open") & """").WaitForExit()
+        Dim Percorso As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Cartella & ":" & Percorso)
+        Try
+            Dim Elenco As frmInputAzienda = ApriElenco()
+            Elenco.cmdIstruzioni_Ministeriali.PerformClick()
+            Elenco.cmdHelp.PerformClick()
+            For i As Integer = 1 To 50
+                If IO.File.Exists(Registro) AndAlso IO.File.ReadAllLines(Registro).Length = 2 Then Exit For
+                Thread.Sleep(100)
+            Next
+            Assert.Equal({IO.Path.Combine(IO.Path.GetDirectoryName(FileDb), "Modelli", "Pagine", "Istruzioni_DI_2016.pdf"), "http://www.zallafen.it/prodotti/di/manuale.aspx"}, IO.File.ReadAllLines(Registro))
+            Assert.Empty(Imprevisti)
+            Elenco.Close()
+        Finally
+            Environment.SetEnvironmentVariable("PATH", Percorso)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GestioneDichiarazione_ApreLaSchedaDellAziendaScelta()
         NuovoArchivio()
         DueAziende()
