@@ -21,7 +21,14 @@ Public Class Csv
         Try
             Dim Impostazioni As New CsvConfiguration(CultureInfo.InvariantCulture) With {
                 .HasHeaderRecord = False, .DetectDelimiter = True, .DetectDelimiterValues = New String() {";", ","}, .BadDataFound = Nothing, .MissingFieldFound = Nothing}
-            Using Lettore As New StreamReader(Percorso), Parser As New CsvParser(Lettore, Impostazioni)
+            ' UTF-8 when the bytes are UTF-8, else the Windows code page that spreadsheets write.
+            Dim Dati() As Byte = File.ReadAllBytes(Percorso), Testo As String
+            Try
+                Testo = New Text.UTF8Encoding(False, True).GetString(Dati).TrimStart(ChrW(&HFEFF))
+            Catch ex As Text.DecoderFallbackException
+                Testo = Text.Encoding.GetEncoding(1252).GetString(Dati)
+            End Try
+            Using Lettore As New StringReader(Testo), Parser As New CsvParser(Lettore, Impostazioni)
                 While Parser.Read()
                     Righe.Add(Parser.Record)
                 End While
