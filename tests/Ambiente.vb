@@ -91,6 +91,24 @@ Public Module Ambiente
         End If
     End Sub
 
+    ' Answers a file dialog (under Mono a form of its own) as the user does: the path typed in its
+    ' file name box, then its Open or Save button.
+    Public Function Scegli(Percorso As String) As Action(Of Form)
+        Return Sub(Finestra As Form)
+                   Controlli(Finestra).OfType(Of ComboBox)().First(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown).Text = Percorso
+                   CType(Finestra.AcceptButton, Button).PerformClick()
+               End Sub
+    End Function
+
+    Private Function Controlli(Padre As Control) As List(Of Control)
+        Dim Tutti As New List(Of Control)
+        For Each Figlio As Control In Padre.Controls
+            Tutti.Add(Figlio)
+            Tutti.AddRange(Controlli(Figlio))
+        Next
+        Return Tutti
+    End Function
+
     ''' <summary>True when every queued answer was given.</summary>
     Public ReadOnly Property TutteDate As Boolean
         Get

@@ -12,24 +12,6 @@ Public Class TelematicoTests
         Base.Execute("INSERT INTO AB_MODELLO VALUES (2, '2', '8', 2016, '2016-06-01', 0, '2', '', 0, 0, '', '', 0, '', '', '', 0, 0, '2016', 'servizi', 99999999.99, 500, '', '', 0, 'GLLPLA70A01F205Y', '', 'GIALLI', 'PAOLA', '', 'F', '2', 0, 0, 0, 0, 0, 0, 0)")
     End Sub
 
-    ' Answers a file dialog (under Mono a form of its own) as the user does: the path typed in its
-    ' file name box, then its Open or Save button.
-    Private Shared Function Scegli(Percorso As String) As Action(Of Form)
-        Return Sub(Finestra As Form)
-                   Controlli(Finestra).OfType(Of ComboBox)().First(Function(C) C.DropDownStyle = ComboBoxStyle.DropDown).Text = Percorso
-                   CType(Finestra.AcceptButton, Button).PerformClick()
-               End Sub
-    End Function
-
-    Private Shared Function Controlli(Padre As Control) As List(Of Control)
-        Dim Tutti As New List(Of Control)
-        For Each Figlio As Control In Padre.Controls
-            Tutti.Add(Figlio)
-            Tutti.AddRange(Controlli(Figlio))
-        Next
-        Return Tutti
-    End Function
-
     ' Every row of the query in the database FileDb, as "field=value".
     Private Shared Function Righe(FileDb As String, Sql As String) As List(Of String)
         Dim Valori As New List(Of String)

@@ -31,14 +31,6 @@ Public Class frmImportaCSVTests
         Return Percorso
     End Function
 
-    ''' <summary>Answers a file dialog as the user does: the path in its File name box, then Open or Save.</summary>
-    Private Shared Function Scegli(Percorso As String) As Action(Of Form)
-        Return Sub(Finestra)
-                   Finestra.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Percorso
-                   CType(Finestra.AcceptButton, Button).PerformClick()
-               End Sub
-    End Function
-
     Private Shared Function Conta(Tabella As String) As Long
         Return Valore("SELECT COUNT(*) AS N FROM " & Tabella, "N")
     End Function
