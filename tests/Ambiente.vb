@@ -43,10 +43,21 @@ Public Module Ambiente
         Return FileDb
     End Function
 
+    ''' <summary>Runs the SQL with its ? marks bound to the values in order, as the program binds its own.</summary>
+    Public Function Esegui(Sql As String, ParamArray Valori() As Object) As ADODB.Recordset
+        Dim Cmd As New ADODB.Command
+        Cmd.ActiveConnection = Base
+        Cmd.CommandText = Sql
+        For Each V As Object In Valori
+            Cmd.Parameters.Append(Cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, V))
+        Next
+        Esegui = New ADODB.Recordset
+        Esegui.Open(Cmd, , 1, 1)
+    End Function
+
     ''' <summary>The value of one field of the first row that the query gives (Nothing for no row).</summary>
-    Public Function Valore(Sql As String, Campo As String) As Object
-        Dim Rs As New ADODB.Recordset
-        Rs.Open(Sql, Base, 1, 1)
+    Public Function Valore(Sql As String, Campo As String, ParamArray Valori() As Object) As Object
+        Dim Rs As ADODB.Recordset = Esegui(Sql, Valori)
         Valore = If(Rs.EOF, Nothing, Rs.Fields(Campo).Value)
         Rs.Close()
     End Function
@@ -108,6 +119,15 @@ Public Module Ambiente
         Next
         Return Tutti
     End Function
+
+    ''' <summary>Ticks the check box of each shown row given, the one cell of the grid that a click can change.</summary>
+    Public Sub Spunta(Griglia As DataGridView, ParamArray Righe() As Integer)
+        Dim Colonna As Integer = Griglia.Columns.OfType(Of DataGridViewCheckBoxColumn)().First(Function(C) Not C.ReadOnly).Index
+        Dim Mostrate As List(Of DataGridViewRow) = Griglia.Rows.Cast(Of DataGridViewRow)().Where(Function(R) R.Visible).ToList()
+        For Each i As Integer In Righe
+            Mostrate(i).Cells(Colonna).Value = True
+        Next
+    End Sub
 
     ''' <summary>True when every queued answer was given.</summary>
     Public ReadOnly Property TutteDate As Boolean

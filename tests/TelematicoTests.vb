@@ -41,8 +41,7 @@ Public Class TelematicoTests
         Rispondi(MsgBoxResult.Ok)
         Invio.cmdCreaFile.PerformClick()
         Assert.False(File.Exists(Percorso))
-        Invio.rptcLista.GetRow(0).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
-        Invio.rptcLista.GetRow(1).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
+        Spunta(Invio.rptcLista, 0, 1)
         Rispondi(Scegli(Percorso), MsgBoxResult.Ok)
         Invio.cmdCreaFile.PerformClick()
         Dim Testo As String = File.ReadAllText(Percorso)

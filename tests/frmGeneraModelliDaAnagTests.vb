@@ -9,10 +9,11 @@ Public Class frmGeneraModelliDaAnagTests
 
     ' Company 1 (INTCF as given) with declarations 4 and X; company 2 with 9; the recipients given.
     Private Shared Sub Archivio(Intermediario As String, ParamArray Destinatari() As String)
-        Base.Execute("INSERT INTO AB_AZIENDE (CodiceAz, CF, PIVA, Persona, DENOMINAZIONE, INTCF, ABACO) VALUES ('1', '01234567897', '01234567897', 0, 'ALFA SRL', '" & Intermediario & "', 0)")
+        Esegui("INSERT INTO AB_AZIENDE (CodiceAz, CF, PIVA, Persona, DENOMINAZIONE, INTCF, ABACO) VALUES ('1', '01234567897', '01234567897', 0, 'ALFA SRL', ?, 0)", Intermediario)
         Base.Execute("INSERT INTO AB_MODELLO (CodiceAz, NUMERO) VALUES ('1', '4'), ('1', 'X'), ('2', '9')")
         For Each Riga As String In Destinatari
-            Base.Execute("INSERT INTO ANA_DESTINATARI VALUES ('" & Riga.Replace(";", "', '") & "')")
+            Dim Campi() As String = Riga.Split(";"c)
+            Esegui("INSERT INTO ANA_DESTINATARI VALUES (" & String.Join(", ", Campi.Select(Function(C) "?")) & ")", Campi)
         Next
         CodAnaAzienda = "1"
     End Sub
@@ -31,7 +32,7 @@ Public Class frmGeneraModelliDaAnagTests
     End Function
 
     Private Shared Function Campo(Numero As String, Nome As String) As Object
-        Return Valore("SELECT * FROM AB_MODELLO WHERE CodiceAz='1' AND NUMERO='" & Numero & "'", Nome)
+        Return Valore("SELECT * FROM AB_MODELLO WHERE CodiceAz='1' AND NUMERO=?", Nome, Numero)
     End Function
 
     <Fact>
@@ -62,10 +63,9 @@ Public Class frmGeneraModelliDaAnagTests
         Archivio("", TreDestinatari)
         Dim Modulo As frmGeneraModelliDaAnag = ApriModulo()
         Assert.Equal(5L, Modulo.txtNUMERO.Value)
-        Modulo.rptcListaAna.GetRow(1).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
-        Modulo.rptcListaAna.GetRow(2).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
+        Spunta(Modulo.rptcListaAna, 1, 2)
         Modulo.cmdModello.PerformClick()
-        Assert.True(Modulo.UiTabPage2.Selected)
+        Assert.Same(Modulo.UiTabPage2, Modulo.tabGenModDaAnag.SelectedTab)
         Assert.Equal("2016", Modulo.lblANNODICHIARAZIONE.Text)
         Modulo.txtNUMERO.Value = 7
         Modulo.txtDESCRIZIONEMERCE.Text = "merci varie"
@@ -114,7 +114,7 @@ Public Class frmGeneraModelliDaAnagTests
         Archivio("RSSMRA80A01H501U", TreDestinatari)
         Dim Modulo As frmGeneraModelliDaAnag = ApriModulo()
         Modulo.cmdModello.PerformClick()
-        Modulo.rptcListaAna.GetRow(0).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
+        Spunta(Modulo.rptcListaAna, 0)
         Dim Fermati As New List(Of String)
         ' Commitment date, signature date, period from, period to, reference: each row fails one check.
         For Each Caso As String In {";15/03/2016;;;3", "31/02/2016;15/03/2016;;;3", "10/03/2016;;;;3", "10/03/2016;31/02/2016;;;3",
@@ -155,15 +155,13 @@ Public Class frmGeneraModelliDaAnagTests
         Archivio("", "RSSMRA80A01H501U;12345678903;ROSSI;MARIO;;M", ";12345678903;;;SENZA CODICE;", "12345678901;12345678903;;;PIVA ERRATA;",
                  "RSSMRA80A01H501X;12345678903;;;CF ERRATO;", "12345678903;;;;SENZA PIVA;", "01234567897;12345678901;;;PIVA ERRATA;")
         Dim Modulo As frmGeneraModelliDaAnag = ApriModulo()
-        For i As Integer = 0 To Modulo.rptcListaAna.RowCount - 1
-            Modulo.rptcListaAna.GetRow(i).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
-        Next
+        Spunta(Modulo.rptcListaAna, Enumerable.Range(0, Modulo.rptcListaAna.RowCount).ToArray())
         Modulo.cmdModello.PerformClick()
         Modulo.txtDATAFIRMA.Text = "15/03/2016"
         Modulo.chkDICIVAPRESENTATA.Checked = True
         Rispondi(MsgBoxResult.Ok)
         Modulo.cmdGenera.PerformClick()
-        Dim Anomalie = {"RSSMRA80A01H501U", "", "12345678901", "RSSMRA80A01H501X", "12345678903", "01234567897"}.Select(Function(Cf) CBool(Valore("SELECT * FROM AB_MODELLO WHERE DESTCF='" & Cf & "'", "Anomalia")))
+        Dim Anomalie = {"RSSMRA80A01H501U", "", "12345678901", "RSSMRA80A01H501X", "12345678903", "01234567897"}.Select(Function(Cf) CBool(Valore("SELECT * FROM AB_MODELLO WHERE DESTCF=?", "Anomalia", Cf)))
         Assert.Equal({False, True, True, True, True, True}, Anomalie)
         Assert.Empty(Imprevisti)
     End Sub

@@ -49,7 +49,7 @@ Public Class frmGestioneModelloTests
                      {Scheda.txtCF.Text, Scheda.txtPIVA.Text, Scheda.txtCOGNOME.Text, Scheda.txtNOME.Text, Scheda.txtCOMUNENASCITA.Text, Scheda.txtPRNASCITA.Text, Scheda.txtDATANASCITA.Text, Scheda.cmbSESSO.Text, Scheda.txtTEL.Text, Scheda.txtEMAIL.Text})
         Assert.Equal({"BNCMRA80A01H501A", "BIANCHI", "MARIA", "F", "02/02/1960", "MILANO", "MI", "01234567897", "01234567897"},
                      {Scheda.txtRCF.Text, Scheda.txtRCOGNOME.Text, Scheda.txtRNOME.Text, Scheda.cmbRSESSO.Text, Scheda.txtRDATANASCITA.Text, Scheda.txtRCOMUNENASCITA.Text, Scheda.txtRPRNASCITA.Text, Scheda.txtRCFSOC.Text, Scheda.txtINTCF.Text})
-        Assert.Equal(15, Scheda.cmbRCODICECARICA.Items.Count)
+        Assert.Equal(15, CType(Scheda.cmbRCODICECARICA, ComboBox).Items.Count)
         Assert.Equal("07", Scheda.cmbRCODICECARICA.SelectedValue)
         Assert.StartsWith("7 Erede", Scheda.cmbRCODICECARICA.Text)
         Scheda.optPersona2.Checked = True

@@ -69,7 +69,7 @@ Public Class frmImportaCSVTests
         Assert.Equal({"12345678903", "BETA; SNC", "ROSSI", "MARIO", "M"},
                      {"DESTPIVA", "DESTDENOMINAZIONE", "DESTCOGNOME", "DESTNOME", "DESTSESSO"}.Select(Function(c) CStr(Valore("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='RSSMRA80A01H501U'", c))))
         Assert.Equal(New String("A"c, 60), Valore("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='01234567897'", "DESTDENOMINAZIONE"))
-        Assert.Equal(0L, Conta("AB_MODELLO WHERE NUMERO<>'4'"))
+        Assert.Equal(0L, Valore("SELECT COUNT(*) AS N FROM AB_MODELLO WHERE NUMERO<>'4'", "N"))
         Assert.Equal(DialogResult.OK, Modulo.DialogResult)
         Assert.True(Modulo.IsDisposed)
     End Sub
@@ -103,7 +103,7 @@ Public Class frmImportaCSVTests
         Modulo.txtDESCRIZIONEMERCE.Text = "MERCI VARIE"
         Importa(Modulo, FileCsv("CF,PIVA,DEN,COG,NOME,SESSO", "RSSMRA80A01H501U,12345678903,,Rossi,Mario,M", "01234567897,,ALFA SRL,,,"), MsgBoxResult.Ok)
         Assert.Equal(DialogResult.OK, Modulo.DialogResult)
-        Dim Campo = Function(Numero As String, Nome As String) Valore("SELECT * FROM AB_MODELLO WHERE CodiceAz='1' AND NUMERO='" & Numero & "'", Nome)
+        Dim Campo = Function(Numero As String, Nome As String) Valore("SELECT * FROM AB_MODELLO WHERE CodiceAz='1' AND NUMERO=?", Nome, Numero)
         Assert.Equal({"RSSMRA80A01H501U", "ROSSI", "10/03/2016", "15/03/2016", "MERCI VARIE", "2016"},
                      {"DESTCF", "DESTCOGNOME", "DATAIMPEGNO", "DATAFIRMA", "DESCRIZIONEMERCE", "ANNODICHIARAZIONE"}.Select(Function(c) CStr(Campo("5", c))))
         Assert.Equal({1500.0, True, True, False}, {Campo("5", "IMPOPERAZIONE"), Campo("5", "ESPORTAZIONI"), Campo("5", "IMPEGNO"), Campo("5", "Anomalia")})
@@ -179,7 +179,7 @@ Public Class frmImportaCSVTests
                                 "01234567897;12345678901;PIVA ERRATA;;;"), MsgBoxResult.Ok)
         Dim Anomalie As New List(Of Boolean)
         For Numero As Integer = 5 To 10
-            Anomalie.Add(CBool(Valore("SELECT * FROM AB_MODELLO WHERE NUMERO='" & Numero & "'", "Anomalia")))
+            Anomalie.Add(CBool(Valore("SELECT * FROM AB_MODELLO WHERE NUMERO=?", "Anomalia", CStr(Numero))))
         Next
         Assert.Equal({False, True, True, True, True, True}, Anomalie)
     End Sub

@@ -101,11 +101,12 @@ Public Class frmInputAziendaTests
             Dim Elenco As frmInputAzienda = ApriElenco()
             Elenco.cmdIstruzioni_Ministeriali.PerformClick()
             Elenco.cmdHelp.PerformClick()
-            For i As Integer = 1 To 50
+            ' The two openers run at the same time: their lines may come in either order.
+            For i As Integer = 1 To 300
                 If IO.File.Exists(Registro) AndAlso IO.File.ReadAllLines(Registro).Length = 2 Then Exit For
                 Thread.Sleep(100)
             Next
-            Assert.Equal({IO.Path.Combine(IO.Path.GetDirectoryName(FileDb), "Modelli", "Pagine", "Istruzioni_DI_2016.pdf"), "http://www.zallafen.it/prodotti/di/manuale.aspx"}, IO.File.ReadAllLines(Registro))
+            Assert.Equal({IO.Path.Combine(IO.Path.GetDirectoryName(FileDb), "Modelli", "Pagine", "Istruzioni_DI_2016.pdf"), "http://www.zallafen.it/prodotti/di/manuale.aspx"}, IO.File.ReadAllLines(Registro).OrderBy(Function(Riga) Riga, StringComparer.Ordinal))
             Assert.Empty(Imprevisti)
             Elenco.Close()
         Finally

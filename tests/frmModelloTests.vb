@@ -106,12 +106,12 @@ Public Class frmModelloTests
         Assert.Equal(CStr(ID), M.lblID.Text)
         Assert.True(M.lblAnomalia.Visible)
         For Each Campo In {"Anomalia", "ACQUISTI", "IMPEGNO", "FIRMA", "ESPORTAZIONI"}
-            Assert.True(CBool(Valore("SELECT * FROM AB_MODELLO WHERE ID=" & ID, Campo)), Campo)
+            Assert.True(CBool(Valore("SELECT * FROM AB_MODELLO WHERE ID=?", Campo, ID)), Campo)
         Next
         Dim Attesi As New Dictionary(Of String, Object) From {{"CodiceAz", "7"}, {"ANNO", 2016L}, {"DATAIMPEGNO", "10/03/2016"}, {"DATAFIRMA", "15/03/2016"}, {"TIPO_IMPEGNO", "1"}, {"PERIODODA", "01/01/2016"}, {"PERIODOA", "31/12/2016"},
             {"DESTCF", "VRDGPP80A01H501X"}, {"DESTCOGNOME", "VERDI"}, {"DESTSESSO", "M"}, {"TIPOPLAFON", "1"}, {"PROTOCOLLO1", ""}, {"DATACREAZIONEMOD", Today}}
         For Each Coppia In Attesi
-            Assert.Equal(Coppia.Value, Valore("SELECT * FROM AB_MODELLO WHERE ID=" & ID, Coppia.Key))
+            Assert.Equal(Coppia.Value, Valore("SELECT * FROM AB_MODELLO WHERE ID=?", Coppia.Key, ID))
         Next
         Assert.Equal({"01234567897", "VERDI", "GIUSEPPE", "M"}, {"DESTPIVA", "DESTCOGNOME", "DESTNOME", "DESTSESSO"}.Select(Function(C) Valore("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='VRDGPP80A01H501X'", C)))
 
@@ -121,7 +121,7 @@ Public Class frmModelloTests
         Comando(M, "Stampa Dichiarazione d'Intento")
         Assert.Equal({"Controllo", "Controllo", "Versione dimostrativa"}, Titoli)
         Assert.Equal(3L, Righe())
-        Assert.Equal("MARIO ROSSI", Valore("SELECT FIRMAST FROM AB_MODELLO WHERE ID=" & ID, "FIRMAST"))
+        Assert.Equal("MARIO ROSSI", Valore("SELECT FIRMAST FROM AB_MODELLO WHERE ID=?", "FIRMAST", ID))
         Assert.True(M.Enabled)
         Assert.Empty(Imprevisti)
         M.Dispose()
@@ -242,7 +242,7 @@ Public Class frmModelloTests
         Assert.Equal(2L, Righe())
         Rispondi(MsgBoxResult.Yes)
         Comando(M, "Elimina dichiarazione")
-        Assert.Null(Valore("SELECT ID FROM AB_MODELLO WHERE ID=" & ID, "ID"))
+        Assert.Null(Valore("SELECT ID FROM AB_MODELLO WHERE ID=?", "ID", ID))
         Assert.Equal(1L, Righe())
         Assert.True(M.IsDisposed)
         Assert.True(Forme.frmGestioneModello.Visible)

@@ -102,9 +102,10 @@ Public Class frmSceltaModelloTests
         Elenco.txtFiltro.Text = ""
         Assert.Equal(3, Elenco.rptcListaModelli.RowCount)
         Elenco.chkAttivaFiltro.Checked = True
-        Assert.Equal(Janus.Windows.GridEX.FilterMode.Advanced, Elenco.rptcListaModelli.FilterMode)
+        ' The filter row: a box under each text column's header.
+        Assert.NotEmpty(Elenco.rptcListaModelli.Controls.OfType(Of TextBox)())
         Elenco.chkAttivaFiltro.Checked = False
-        Assert.Equal(Janus.Windows.GridEX.FilterMode.None, Elenco.rptcListaModelli.FilterMode)
+        Assert.Empty(Elenco.rptcListaModelli.Controls.OfType(Of TextBox)())
         Elenco.Close()
     End Sub
 
@@ -114,7 +115,7 @@ Public Class frmSceltaModelloTests
         Dichiarazioni()
         Dim Elenco As frmSceltaModello = ApriElenco()
         Elenco.txtFiltro.Text = "1"
-        Elenco.rptcListaModelli.GetRow(1).CheckState = Janus.Windows.GridEX.RowCheckState.Checked
+        Spunta(Elenco.rptcListaModelli, 1)
         Rispondi(MsgBoxResult.No)
         Elenco.cmdElimina.PerformClick()
         Assert.Equal(4L, Valore("SELECT COUNT(*) AS N FROM AB_MODELLO", "N"))

@@ -134,16 +134,6 @@ Namespace Janus.Windows.EditControls
         Public Sub Clear()
             owner.BaseItems.Clear()
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return owner.BaseItems.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As UIComboBoxItem
-            Get
-                Return CType(owner.BaseItems(index), UIComboBoxItem)
-            End Get
-        End Property
     End Class
 
     ''' <summary>A ComboBox of UIComboBoxItem; SelectedValue is the chosen item's Value, and setting it

@@ -290,16 +290,12 @@ Namespace Janus.Windows.GridEX
             End Get
         End Property
         ''' <summary>The check box of the layout's ActAsSelector column (Unchecked when there is none).</summary>
-        Public Property CheckState As RowCheckState
+        Public ReadOnly Property CheckState As RowCheckState
             Get
                 Dim c = grid.SelectorColumn()
                 If c Is Nothing Then Return RowCheckState.Unchecked
                 Return If(Equals(Row.Cells(c.Column.Index).Value, True), RowCheckState.Checked, RowCheckState.Unchecked)
             End Get
-            Set(value As RowCheckState)
-                Dim c = grid.SelectorColumn()
-                If c IsNot Nothing Then Row.Cells(c.Column.Index).Value = (value = RowCheckState.Checked)
-            End Set
         End Property
         ''' <summary>Cell values are stored as they are set, so editing needs no bracket.</summary>
         Public Sub BeginEdit()
@@ -483,13 +479,8 @@ Namespace Janus.Windows.GridEX
             Return New GridEXRow(Me, list(index))
         End Function
 
-        ''' <summary>Index of the current row among the shown rows (-1 when none); setting it makes
-        ''' that row current and selected.</summary>
-        Public Property Row As Integer
-            Get
-                If CurrentRow Is Nothing Then Return -1
-                Return ShownRows().IndexOf(CurrentRow)
-            End Get
+        ''' <summary>Makes the row of that index among the shown rows current and selected.</summary>
+        Public WriteOnly Property Row As Integer
             Set(value As Integer)
                 Dim list = ShownRows()
                 If value < 0 OrElse value >= list.Count Then Return
@@ -526,23 +517,18 @@ Namespace Janus.Windows.GridEX
             Row = 0
         End Sub
 
-        Private mode As FilterMode
         Private ReadOnly filterBoxes As New Dictionary(Of DataGridViewColumn, TextBox)
 
         ''' <summary>Other than None, shows a filter row: a box under each text column's header. A row
         ''' is shown only when each column's text contains its box's text (case aside).</summary>
-        Public Property FilterMode As FilterMode
-            Get
-                Return mode
-            End Get
+        Public WriteOnly Property FilterMode As FilterMode
             Set(value As FilterMode)
-                mode = value
                 For Each b In filterBoxes.Values
                     b.Dispose()
                 Next
                 filterBoxes.Clear()
-                ColumnHeadersHeightSizeMode = If(value = FilterMode.None, DataGridViewColumnHeadersHeightSizeMode.AutoSize, DataGridViewColumnHeadersHeightSizeMode.DisableResizing)
-                If value <> FilterMode.None Then
+                ColumnHeadersHeightSizeMode = If(value = Global.Janus.Windows.GridEX.FilterMode.None, DataGridViewColumnHeadersHeightSizeMode.AutoSize, DataGridViewColumnHeadersHeightSizeMode.DisableResizing)
+                If value <> Global.Janus.Windows.GridEX.FilterMode.None Then
                     ColumnHeadersHeight = 2 * Font.Height + 14
                     For Each c As DataGridViewColumn In Columns
                         If Not c.Visible OrElse TypeOf c IsNot DataGridViewTextBoxColumn Then Continue For

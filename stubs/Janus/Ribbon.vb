@@ -13,8 +13,6 @@ Namespace Janus.Windows.Ribbon
     Public Class OfficeFormAdorner
         Inherits Component
         Implements ISupportInitialize
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             container.Add(Me)
         End Sub

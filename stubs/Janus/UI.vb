@@ -53,12 +53,8 @@ Namespace Janus.Windows.UI.Tab
     Public Class UITabPage
         Inherits TabPage
         Public Property Key As String = ""
-        ''' <summary>True when it is its tab control's selected page; setting True selects it.</summary>
-        Public Property Selected As Boolean
-            Get
-                Dim t = TryCast(Parent, TabControl)
-                Return t IsNot Nothing AndAlso t.SelectedTab Is Me
-            End Get
+        ''' <summary>Setting True selects it in its tab control.</summary>
+        Public WriteOnly Property Selected As Boolean
             Set(value As Boolean)
                 Dim t = TryCast(Parent, TabControl)
                 If value AndAlso t IsNot Nothing Then t.SelectedTab = Me
@@ -74,16 +70,6 @@ Namespace Janus.Windows.UI.Tab
         Public Sub AddRange(pages As UITabPage())
             owner.BasePages.AddRange(pages)
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return owner.BasePages.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As UITabPage
-            Get
-                Return CType(owner.BasePages(index), UITabPage)
-            End Get
-        End Property
         ''' <summary>The page whose Key is <paramref name="key"/>.</summary>
         Default Public ReadOnly Property Item(key As String) As UITabPage
             Get
@@ -260,11 +246,6 @@ Namespace Janus.Windows.UI.StatusBar
                 owner.Items.Add(p.GetItem())
             Next
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
         Default Public ReadOnly Property Item(index As Integer) As UIStatusBarPanel
             Get
                 Return list(index)
@@ -345,8 +326,6 @@ Namespace Janus.Windows.UI.CommandBars
 
         Public Event CommandClick As EventHandler(Of CommandEventArgs)
 
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             container.Add(Me)
         End Sub

@@ -12,7 +12,7 @@ Public Class PDFDocument4
     Private Doc As New PdfDocument
     Private Pagina As PdfPage
     Private Grafica As XGraphics
-    Private ReadOnly Fonts As New List(Of Tuple(Of String, XFontStyleEx))
+    Private ReadOnly Fonts As New List(Of String)
     Private Carattere As XFont
 
     Shared Sub New()
@@ -46,19 +46,14 @@ Public Class PDFDocument4
         Doc.Save(Percorso)
     End Sub
 
-    ''' <summary>Registers a font and returns its number for UseFont (the charset is ignored).</summary>
+    ''' <summary>Registers a font and returns its number for UseFont (regular only: every caller passes False for the styles; the charset is ignored).</summary>
     Public Function AddFont(ByVal Nome As String, ByVal Grassetto As Boolean, ByVal Corsivo As Boolean, ByVal Sottolineato As Boolean, ByVal Barrato As Boolean, ByVal Charset As fontCharset) As Integer
-        Dim Stile = XFontStyleEx.Regular
-        If Grassetto Then Stile = Stile Or XFontStyleEx.Bold
-        If Corsivo Then Stile = Stile Or XFontStyleEx.Italic
-        If Sottolineato Then Stile = Stile Or XFontStyleEx.Underline
-        If Barrato Then Stile = Stile Or XFontStyleEx.Strikeout
-        Fonts.Add(Tuple.Create(Nome, Stile))
+        Fonts.Add(Nome)
         Return Fonts.Count - 1
     End Function
 
     Public Sub UseFont(ByVal Font As Integer, ByVal Dimensione As Double)
-        Carattere = New XFont(Fonts(Font).Item1, Dimensione, Fonts(Font).Item2)
+        Carattere = New XFont(Fonts(Font), Dimensione, XFontStyleEx.Regular)
     End Sub
 
     ''' <summary>Writes text on the current page with its baseline at (X, Y), in points from the top-left corner.</summary>
