@@ -60,6 +60,19 @@ Public Class TelematicoTests
     End Sub
 
     <Fact>
+    Public Sub CreaFile_UnaDescrizioneSuDueRigheStaInUnSoloRecord()
+        Dim FileDb As String = NuovoArchivio()
+        DueDichiarazioni()
+        Esegui("UPDATE AB_MODELLO SET DESCRIZIONEMERCE = ? WHERE ID = 1", "materie" & vbCrLf & "prime")
+        Dim Percorso As String = Path.Combine(Path.GetDirectoryName(FileDb), "invio.txt")
+        ScriviFileTelematico(Percorso, New List(Of Long) From {1})
+        Dim Record() As String = Split(File.ReadAllText(Percorso).TrimEnd(), vbCrLf)
+        Assert.Equal(3, Record.Length)
+        Assert.Equal(LunghezzaRecord, Record(1).Length)
+        Assert.Equal("materie prime", LeggiFileTelematico(Percorso, "").Single()("DESCRIZIONEMERCE"))
+    End Sub
+
+    <Fact>
     Public Sub ImportaFile_RestituisceAziendeEDichiarazioniConTuttiICampi()
         Dim Prima As String = NuovoArchivio()
         DueDichiarazioni()

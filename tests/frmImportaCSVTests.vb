@@ -61,12 +61,13 @@ Public Class frmImportaCSVTests
         Base.Execute("INSERT INTO ANA_DESTINATARI VALUES ('RSSMRA80A01H501U', '11111111111', 'VECCHIO', 'X', 'Y', 'F')")
         Dim Modulo As frmImportaCSV = ApriModulo()
         Modulo.optTipoImport1.Checked = True
-        Importa(Modulo, FileCsv(Intestazione,
-                                " RSSMRA80A01H501U ;12.345.678-903;""Beta; snc"";Rossi;Mario;m",
-                                "01234567897;01234567897;" & New String("a"c, 70) & ";;;",
-                                ";12345678903;Senza codice;;;"), MsgBoxResult.Ok)
+        ' Separated by ";", with a comma in a field of every line.
+        Importa(Modulo, FileCsv(Intestazione.Replace("3Denominazione", "3Denominazione, ragione sociale"),
+                                " RSSMRA80A01H501U ;12.345.678-903;""Beta; snc"";Rossi;Mario, Luigi;m",
+                                "01234567897;01234567897;" & New String("a"c, 70) & ", S.r.l.;;;",
+                                ";12345678903;Senza codice, scartato;;;"), MsgBoxResult.Ok)
         Assert.Equal(2L, Conta("ANA_DESTINATARI"))
-        Assert.Equal({"12345678903", "BETA; SNC", "ROSSI", "MARIO", "M"},
+        Assert.Equal({"12345678903", "BETA; SNC", "ROSSI", "MARIO, LUIGI", "M"},
                      {"DESTPIVA", "DESTDENOMINAZIONE", "DESTCOGNOME", "DESTNOME", "DESTSESSO"}.Select(Function(c) CStr(Valore("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='RSSMRA80A01H501U'", c))))
         Assert.Equal(New String("A"c, 60), Valore("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='01234567897'", "DESTDENOMINAZIONE"))
         Assert.Equal(0L, Valore("SELECT COUNT(*) AS N FROM AB_MODELLO WHERE NUMERO<>'4'", "N"))

@@ -117,9 +117,9 @@ Public Class frmModelloTests
 
         ' A second save (here through Stampa, which then stops at the licence) rewrites the same row.
         M.txtFIRMAST.Text = "MARIO ROSSI"
-        Rispondi(MsgBoxResult.Yes, MsgBoxResult.Ok)
+        Rispondi(MsgBoxResult.Yes)
         Comando(M, "Stampa Dichiarazione d'Intento")
-        Assert.Equal({"Controllo", "Controllo", "Versione dimostrativa"}, Titoli)
+        Assert.Equal({"Controllo", "Controllo"}, Titoli)
         Assert.Equal(3L, Righe())
         Assert.Equal("MARIO ROSSI", Valore("SELECT FIRMAST FROM AB_MODELLO WHERE ID=?", "FIRMAST", ID))
         Assert.True(M.Enabled)
@@ -135,6 +135,30 @@ Public Class frmModelloTests
         Assert.Same(Scheda, M.tabModello.SelectedTab)
         If Campo IsNot Nothing Then Assert.True(Campo.Focused, Campo.Name)
         Assert.Equal(2L, Righe())
+    End Sub
+
+    <Fact>
+    Public Sub Salva_UnaSocietaSenzaSessoPassaDallAnagraficaAllaGenerazioneAutomatica()
+        NuovoArchivio()
+        UnaAzienda()
+        Dim M As frmModello = Apri(0)
+        Compila(M)
+        Comando(M, "Salva")
+        M.Dispose()
+        Assert.Equal("", Valore("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='01234567897'", "DESTSESSO"))
+        Dim Genera As New frmGeneraModelliDaAnag
+        Genera.Show()
+        Application.DoEvents()
+        Spunta(Genera.rptcListaAna, 0)
+        Genera.cmdModello.PerformClick()
+        Genera.txtDATAIMPEGNO.Text = "10/03/2016"
+        Genera.txtDATAFIRMA.Text = "15/03/2016"
+        Genera.chkESPORTAZIONI.Checked = True
+        Rispondi(MsgBoxResult.Ok)
+        Genera.cmdGenera.PerformClick()
+        Assert.Equal({"ACME SPA", ""}, {"DESTDENOMINAZIONE", "DESTSESSO"}.Select(Function(C) Valore("SELECT * FROM AB_MODELLO WHERE NUMERO='5'", C)))
+        Assert.Equal({Genera.Text}, Titoli)
+        Assert.Empty(Imprevisti)
     End Sub
 
     <Fact>

@@ -125,10 +125,9 @@ Public Class frmSceltaModelloTests
         Assert.Equal(3L, Valore("SELECT COUNT(*) AS N FROM AB_MODELLO", "N"))
         Assert.Equal({"1"}, Righe(Elenco.rptcListaModelli, "NUMERO"))
         Assert.Equal({"Elimina dichiarazioni", "Elimina dichiarazioni"}, Titoli)
-        ' Printing stops at the licence check.
-        Rispondi(MsgBoxResult.Ok)
+        ' Printing stops at the licence check, with no message and no folder dialog.
         Elenco.cmdStampa.PerformClick()
-        Assert.Equal("Versione dimostrativa", Titoli.Last())
+        Assert.Equal(2, Titoli.Count)
         Assert.Empty(Imprevisti)
         Elenco.Close()
     End Sub

@@ -54,11 +54,9 @@ Public Module basModulo
         Return False
     End Function
 
-    ''' <summary>Licence check for printing: True while the program is not registered.</summary>
+    ''' <summary>Licence check for printing: True while the program is not registered. It shows no message.</summary>
     Public Function VersioneDemo() As Boolean
-        If RegistrazioneDI2016.Registrazione.ProgrammaRegistrato() Then Return False
-        MsgBox("La stampa non è disponibile nella versione non registrata.", MsgBoxStyle.Information, "Versione dimostrativa")
-        Return True
+        Return Not RegistrazioneDI2016.Registrazione.ProgrammaRegistrato()
     End Function
 
     ''' <summary>

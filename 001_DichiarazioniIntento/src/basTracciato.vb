@@ -13,7 +13,7 @@ Public Module basTracciato
     Private ReadOnly Latin1 As Text.Encoding = Text.Encoding.GetEncoding(28591)
 
     ' Record, table of the field ("" for the record's own), field, start (from 1), length, format: AN text
-    ' padded with spaces, NU number and IM amount in cents zero-filled, CB flag 0/1, DT date ddMMyyyy.
+    ' padded with spaces (a line break written as a space), NU number and IM amount in cents zero-filled, CB flag 0/1, DT date ddMMyyyy.
     ' A blank field stands for an empty value (Null, or "" for AN).
     Public ReadOnly Tracciato() As (Record As String, Tabella As String, Campo As String, Inizio As Integer, Lunghezza As Integer, Formato As String) = {
         ("A", "", "TIPORECORD", 1, 1, "AN"),
@@ -142,7 +142,7 @@ Public Module basTracciato
                     Case "IM" : Testo = Format(CLng(Math.Round(CDbl(V) * 100)), StrDup(C.Lunghezza, "0"))
                     Case "CB" : Testo = If(CBool(V), "1", "0")
                     Case "DT" : Testo = CDate(V).ToString("ddMMyyyy")
-                    Case Else : Testo = CStr(V)
+                    Case Else : Testo = Text.RegularExpressions.Regex.Replace(CStr(V), "\r\n?|\n", " ")
                 End Select
             End If
             Riga.Remove(C.Inizio - 1, C.Lunghezza).Insert(C.Inizio - 1, Left(Testo, C.Lunghezza).PadRight(C.Lunghezza))

@@ -204,11 +204,12 @@ Public Class Recordset
     End Sub
 
     ' As Jet, a value is converted to the column's type on assignment, text with the current culture
-    ' ("31/12/2016", "1.234,50"); an empty text in a date or number column is stored as Null.
+    ' ("31/12/2016", "1.234,50"); an empty text in a date or number column is stored as Null. VB's
+    ' Nothing reaches ADO as an Empty variant: a zero-length string in a text column, else Null.
     Private Function ToColumnType(i As Integer, v As Object) As Object
         Dim t As String = Nothing
-        If v Is Nothing Then v = DBNull.Value
-        If Not Types.TryGetValue(Names(i), t) Then Return v
+        If Not Types.TryGetValue(Names(i), t) Then Return If(v, DBNull.Value)
+        If v Is Nothing Then v = If(t.Contains("char") OrElse t.Contains("text"), CObj(""), DBNull.Value)
         If t.StartsWith("bit") Then Return Not IsDBNull(v) AndAlso CBool(v)
         If IsDBNull(v) Then Return v
         If t.Contains("char") OrElse t.Contains("text") Then Return CStr(v)

@@ -1,5 +1,5 @@
 ' Stand-in for the Chilkat CSV component, handing the parsing on to CsvHelper: fields separated by
-' ";" or ",", quoted fields allowed. Only the members that frmImportaCSV calls.
+' ";" (or "," when the first line has no ";"), quoted fields allowed. Only the members that frmImportaCSV calls.
 Imports System.Globalization
 Imports System.IO
 Imports CsvHelper
@@ -19,8 +19,6 @@ Public Class Csv
         Righe.Clear()
         LastErrorText = ""
         Try
-            Dim Impostazioni As New CsvConfiguration(CultureInfo.InvariantCulture) With {
-                .HasHeaderRecord = False, .DetectDelimiter = True, .DetectDelimiterValues = New String() {";", ","}, .BadDataFound = Nothing, .MissingFieldFound = Nothing}
             ' UTF-8 when the bytes are UTF-8, else the Windows code page that spreadsheets write.
             Dim Dati() As Byte = File.ReadAllBytes(Percorso), Testo As String
             Try
@@ -28,6 +26,9 @@ Public Class Csv
             Catch ex As Text.DecoderFallbackException
                 Testo = Text.Encoding.GetEncoding(1252).GetString(Dati)
             End Try
+            ' The form's format is ";", whatever commas the fields hold; a first line with no ";" is read by ",".
+            Dim Impostazioni As New CsvConfiguration(CultureInfo.InvariantCulture) With {
+                .HasHeaderRecord = False, .Delimiter = If(Testo.Split(ControlChars.Lf)(0).Contains(";"), ";", ","), .BadDataFound = Nothing, .MissingFieldFound = Nothing}
             Using Lettore As New StringReader(Testo), Parser As New CsvParser(Lettore, Impostazioni)
                 While Parser.Read()
                     Righe.Add(Parser.Record)
