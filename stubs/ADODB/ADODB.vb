@@ -209,10 +209,11 @@ Public Class Recordset
     Private Function ToColumnType(i As Integer, v As Object) As Object
         Dim t As String = Nothing
         If Not Types.TryGetValue(Names(i), t) Then Return If(v, DBNull.Value)
-        If v Is Nothing Then v = If(t.Contains("char") OrElse t.Contains("text"), CObj(""), DBNull.Value)
+        Dim Testo As Boolean = t.Contains("char") OrElse t.Contains("text")
+        If v Is Nothing Then v = If(Testo, CObj(""), DBNull.Value)
         If t.StartsWith("bit") Then Return Not IsDBNull(v) AndAlso CBool(v)
         If IsDBNull(v) Then Return v
-        If t.Contains("char") OrElse t.Contains("text") Then Return CStr(v)
+        If Testo Then Return CStr(v)
         If TypeOf v Is String AndAlso Trim(v) = "" AndAlso t <> "" Then Return DBNull.Value
         If t.StartsWith("date") Then Return CDate(v)
         If t.Contains("int") Then Return CLng(v)

@@ -28,7 +28,7 @@ Public Class Csv
             End Try
             ' The form's format is ";", whatever commas the fields hold; a first line with no ";" is read by ",".
             Dim Impostazioni As New CsvConfiguration(CultureInfo.InvariantCulture) With {
-                .HasHeaderRecord = False, .Delimiter = If(Testo.Split(ControlChars.Lf)(0).Contains(";"), ";", ","), .BadDataFound = Nothing, .MissingFieldFound = Nothing}
+                .HasHeaderRecord = False, .Delimiter = If(Split(Testo, vbLf, 2)(0).Contains(";"), ";", ","), .BadDataFound = Nothing, .MissingFieldFound = Nothing}
             Using Lettore As New StringReader(Testo), Parser As New CsvParser(Lettore, Impostazioni)
                 While Parser.Read()
                     Righe.Add(Parser.Record)
