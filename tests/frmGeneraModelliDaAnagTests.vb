@@ -154,6 +154,8 @@ Public Class frmGeneraModelliDaAnagTests
         ' Fine; no tax code; numeric code that is no VAT number; wrong tax code; no VAT number; wrong VAT number.
         Archivio("", "RSSMRA80A01H501U;12345678903;ROSSI;MARIO;;M", ";12345678903;;;SENZA CODICE;", "12345678901;12345678903;;;PIVA ERRATA;",
                  "RSSMRA80A01H501X;12345678903;;;CF ERRATO;", "12345678903;;;;SENZA PIVA;", "01234567897;12345678901;;;PIVA ERRATA;")
+        ' A recipient whose other fields are null reads them as empty.
+        Base.Execute("INSERT INTO ANA_DESTINATARI (DESTCF) VALUES ('09876543217')")
         Dim Modulo As frmGeneraModelliDaAnag = ApriModulo()
         Spunta(Modulo.rptcListaAna, Enumerable.Range(0, Modulo.rptcListaAna.RowCount).ToArray())
         Modulo.cmdModello.PerformClick()
@@ -161,8 +163,9 @@ Public Class frmGeneraModelliDaAnagTests
         Modulo.chkDICIVAPRESENTATA.Checked = True
         Rispondi(MsgBoxResult.Ok)
         Modulo.cmdGenera.PerformClick()
-        Dim Anomalie = {"RSSMRA80A01H501U", "", "12345678901", "RSSMRA80A01H501X", "12345678903", "01234567897"}.Select(Function(Cf) CBool(Valore("SELECT * FROM AB_MODELLO WHERE DESTCF=?", "Anomalia", Cf)))
-        Assert.Equal({False, True, True, True, True, True}, Anomalie)
+        Dim Anomalie = {"RSSMRA80A01H501U", "", "12345678901", "RSSMRA80A01H501X", "12345678903", "01234567897", "09876543217"}.Select(Function(Cf) CBool(Valore("SELECT * FROM AB_MODELLO WHERE DESTCF=?", "Anomalia", Cf)))
+        Assert.Equal({False, True, True, True, True, True, True}, Anomalie)
+        Assert.Equal("", Valore("SELECT * FROM AB_MODELLO WHERE DESTCF='09876543217'", "DESTPIVA"))
         Assert.Empty(Imprevisti)
     End Sub
 

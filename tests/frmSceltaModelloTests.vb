@@ -148,15 +148,18 @@ Public Class frmSceltaModelloTests
         Base.Execute("INSERT INTO ANA_DESTINATARI (DESTCF, DESTPIVA, DESTCOGNOME, DESTNOME) VALUES ('VRDGPP70B02F205X', '', 'VERDI', 'GIUSEPPE')")
         Base.Execute("INSERT INTO ANA_DESTINATARI (DESTCF, DESTPIVA, DESTCOGNOME, DESTNOME) VALUES ('BNCLRA75C41H501Y', '', 'BIANCHI', 'LAURA')")
         Base.Execute("INSERT INTO ANA_DESTINATARI (DESTCF, DESTPIVA, DESTDENOMINAZIONE) VALUES ('09876543217', '09876543217', 'BETA SPA')")
-        Dim Codici As String() = Nothing, Filtrati As Integer
+        Dim Codici As String() = Nothing, Filtrati As Integer, PerCodice As String() = Nothing
         Assert.Equal("BNCLRA75C41H501Y", Cerca(Sub(R)
                                                    Codici = Righe(R.rptcListaCerca, "C.F. Dest.")
+                                                   R.txtFiltro.Text = "vrdgpp"
+                                                   PerCodice = Righe(R.rptcListaCerca, "C.F. Dest.")
                                                    R.txtFiltro.Text = "lau"
                                                    Filtrati = R.rptcListaCerca.RowCount
                                                    R.cmdOk.PerformClick()
                                                End Sub))
         Assert.Equal({"09876543217", "BNCLRA75C41H501Y", "VRDGPP70B02F205X"}, Codici)
         Assert.Equal(1, Filtrati)
+        Assert.Equal({"VRDGPP70B02F205X"}, PerCodice)
         Assert.Equal("VRDGPP70B02F205X", Cerca(Sub(R) DoppioClick(R.rptcListaCerca, 2)))
         Assert.Equal("", Cerca(Sub(R) R.cmdCancel.PerformClick()))
         Assert.Empty(Imprevisti)

@@ -152,10 +152,11 @@ Public Class frmGeneraModelliDaAnag
                 If Not myRow Is Nothing Then
                     If myRow.CheckState = Janus.Windows.GridEX.RowCheckState.Checked Then
                         ' ControllaDatiAnomalia must run before GeneraDichiarazione, because
-                        ' GeneraDichiarazione saves the shared Anomalia field as its flag.
-                        ControllaDatiAnomalia(myRow.Cells("DESTCF").Value, myRow.Cells("DESTPIVA").Value, myRow.Cells("DESTCOGNOME").Value, myRow.Cells("DESTNOME").Value, myRow.Cells("DESTDENOMINAZIONE").Value, myRow.Cells("DESTSESSO").Value)
+                        ' GeneraDichiarazione saves the shared Anomalia field as its flag. A null
+                        ' registry field is passed as "".
+                        ControllaDatiAnomalia(myRow.Cells("DESTCF").Value & "", myRow.Cells("DESTPIVA").Value & "", myRow.Cells("DESTCOGNOME").Value & "", myRow.Cells("DESTNOME").Value & "", myRow.Cells("DESTDENOMINAZIONE").Value & "", myRow.Cells("DESTSESSO").Value & "")
 
-                        GeneraDichiarazione(myRow.Cells("DESTCF").Value, myRow.Cells("DESTPIVA").Value, myRow.Cells("DESTCOGNOME").Value, myRow.Cells("DESTNOME").Value, myRow.Cells("DESTDENOMINAZIONE").Value, myRow.Cells("DESTSESSO").Value, NRdic)
+                        GeneraDichiarazione(myRow.Cells("DESTCF").Value & "", myRow.Cells("DESTPIVA").Value & "", myRow.Cells("DESTCOGNOME").Value & "", myRow.Cells("DESTNOME").Value & "", myRow.Cells("DESTDENOMINAZIONE").Value & "", myRow.Cells("DESTSESSO").Value & "", NRdic)
                         ' Numbers advance only for checked rows. For example, starting at 5 with
                         ' three rows checked, the declarations get 5, 6 and 7.
                         NRdic = NRdic + 1

@@ -109,6 +109,7 @@ errori:
 
 
             End If
+            rs.Close()
         End If
         Exit Sub
 errori:
@@ -255,7 +256,7 @@ errori:
             rs.Open("SELECT * FROM [AB_MODELLO] WHERE CodiceAz='" & Replace(CodAnaAzienda, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF = False Then
                 ' Cancel leaves this form open without opening a declaration.
-                If frmSceltaModello.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+                If frmSceltaModello.ShowDialog() = Windows.Forms.DialogResult.Cancel Then rs.Close() : Exit Sub
                 ' RichiamaModelloEsistente gets 0 both when the picker returns no selection and
                 ' when the company has no declarations.
                 If RisultatoRicerca = "" Then

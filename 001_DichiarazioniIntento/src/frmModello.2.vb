@@ -342,8 +342,9 @@ errori:
             rs.AddNew()
         Else
             rs.Open("SELECT * FROM AB_MODELLO WHERE ID=" & CLng(lblID.Text) & "", Base, 1, 3)
-            ' If the stored ID no longer exists, a new row is added instead of failing.
-            If rs.EOF Then rs.AddNew()
+            ' If the stored ID no longer exists, a new row is added instead of failing, and its
+            ' ID is taken below as for a new declaration.
+            If rs.EOF Then rs.AddNew() : lblID.Text = "0"
         End If
 
         rs("CodiceAZ").Value = CodAnaAzienda

@@ -178,9 +178,9 @@ Public Class frmRicerca
                     End If
 
                     rigaGrid.Cells(4).Value = ""
-                    ' Cells 1 to 3 are joined into the hidden search text, each after a space;
-                    ' cell 0 is not included.
-                    For I = 1 To 3
+                    ' Cells 0 to 3, all shown, are joined into the hidden search text, each
+                    ' after a space.
+                    For I = 0 To 3
                         rigaGrid.Cells(4).Value = rigaGrid.Cells(4).Value & " " & rigaGrid.Cells(I).Value
                     Next I
 
