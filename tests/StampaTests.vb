@@ -72,6 +72,25 @@ Public Class StampaTests
     End Sub
 
     <Fact>
+    Public Sub CartellaTemporaneaMancante_OgniPaginaDaLErroreELaStampaNonSiBlocca()
+        Dim FileDb As String = Dichiarazione()
+        Dim Temp As String = Environment.GetEnvironmentVariable("TEMP")
+        Environment.SetEnvironmentVariable("TEMP", Path.Combine(Path.GetDirectoryName(FileDb), "manca"))
+        Dim Stampa As New DllStampaModello.clsStampaModello
+        Environment.SetEnvironmentVariable("TEMP", Temp)
+        ' Run apart, so that a wait that never ends fails the test.
+        Dim Lavoro As New Threading.Thread(Sub()
+                                               Rispondi(MsgBoxResult.Yes, MsgBoxResult.Yes, MsgBoxResult.Yes)
+                                               Stampa.IniziaStampa(Path.Combine(Path.GetDirectoryName(FileDb), "Modelli", "Pagine"), "1", ConnessioneVista, "1")
+                                           End Sub) With {.IsBackground = True}
+        Lavoro.SetApartmentState(Threading.ApartmentState.STA)
+        Lavoro.Start()
+        Assert.True(Lavoro.Join(60000))
+        Assert.Equal({"Errore", "Errore", "Errore"}, Titoli)
+        Assert.Empty(Imprevisti)
+    End Sub
+
+    <Fact>
     Public Sub Prova_ConLaSoluzioneAccantoOgniCampoMostraIlSuoNumero()
         Dim FileDb As String = Dichiarazione()
         Dim Copia As String = Path.Combine(Path.GetDirectoryName(FileDb), "esempio")

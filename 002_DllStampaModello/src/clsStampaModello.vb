@@ -260,6 +260,9 @@ Public Class clsStampaModello
         Exit Function
 Errore:
         If GestioneERRORE(Err.Number, Err.Description, "InizioStampa", False) <> "N" Then Resume Next
+        ' On "N" the connection is closed as on the other paths.
+        If Not Base Is Nothing Then Base.Close()
+        Base = Nothing
 
         Cursor.Current = Cursors.Default
     End Function
@@ -316,7 +319,10 @@ Errore:
             frmProg.Refresh()
         Next
         PDFPrincipale.SaveToFile(NomeFile, False)
-        ' The list form is closed and disposed once the merged file is saved.
+        ' The temp pages are deleted once merged, then the list form is closed and disposed.
+        For Pag = 0 To FrmL.lstvLista.Items.Count - 1
+            IO.File.Delete(FrmL.lstvLista.Items(Pag).Text)
+        Next
         FrmL.Close()
         FrmL.Dispose()
 
@@ -365,8 +371,9 @@ Errore:
         itmX.SubItems.Add(SubNX)
         FrmL.lstvLista.Items.Add(itmX)
 
-        ' Loops with no timeout until the saved file exists.
-        Do Until IO.File.Exists(FilePDFTemp) = True
+        ' Loops until the saved file exists, for at most 5 seconds: a save that failed writes none.
+        Dim FineAttesa As Date = Now.AddSeconds(5)
+        Do Until IO.File.Exists(FilePDFTemp) = True Or Now > FineAttesa
         Loop
         Thread.Sleep(1000)
         frmProg.Refresh()
