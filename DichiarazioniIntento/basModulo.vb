@@ -96,7 +96,7 @@ Public Module basModulo
         If CodAnaAzienda = "" Then
             If CodiceAzNuovo = "" Then
                 Dim Ultimo As Long = 0
-                rs.Open("SELECT CodiceAz FROM AB_AZIENDE", Base, 1, 1)
+                rs.Open("SELECT CodiceAz FROM AB_AZIENDE", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
                 Do While Not rs.EOF
                     If Val(rs.Fields("CodiceAz").Value) > Ultimo Then Ultimo = Val(rs.Fields("CodiceAz").Value)
                     rs.MoveNext()

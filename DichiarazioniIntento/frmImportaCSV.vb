@@ -11,7 +11,7 @@ Public Class frmImportaCSV
         Dim RagioneSociale As String
 
         ' Single quotes are doubled so the code stays a valid SQL string literal.
-        rs.Open("SELECT * FROM AB_AZIENDE WHERE CodiceAz='" & Replace(CStr(CodAnaAzienda), "'", "''") & "'", Base, 1, 1)
+        rs.Open("SELECT * FROM AB_AZIENDE WHERE CodiceAz='" & Replace(CStr(CodAnaAzienda), "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
 
         RagioneSociale = ""
         If rs.EOF = False Then
@@ -189,7 +189,7 @@ Errore:
                     ' Records are matched on DESTCF. An existing record is overwritten and a
                     ' missing one is added, so when a tax code appears twice in the file, the last
                     ' row's values remain.
-                    rs.Open("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='" & Replace(CStr(Dato(1)), "'", "''") & "'", Base, 1, 3)
+                    rs.Open("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='" & Replace(CStr(Dato(1)), "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     If rs.EOF = True Then rs.AddNew()
                     rs.Fields("DESTCF").Value = Dato(1)
                     rs.Fields("DESTPIVA").Value = Dato(2)
@@ -324,7 +324,7 @@ Errore:
         End If
 
         Dim rs As New ADODB.Recordset
-        rs.Open("SELECT * FROM AB_MODELLO", Base, 1, 3)
+        rs.Open("SELECT * FROM AB_MODELLO", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         rs.AddNew()
         rs.Fields("CodiceAZ").Value = basModulo.CodAnaAzienda
         rs.Fields("DATAIMPEGNO").Value = txtDATAIMPEGNO.Text
@@ -584,7 +584,7 @@ Errore:
         Dim TrovatoNumero As Integer
 
         Dim rs As New ADODB.Recordset
-        rs.Open("SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz='" & Replace(CStr(CodAnaAzienda), "'", "''") & "'", Base, 1, 1)
+        rs.Open("SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz='" & Replace(CStr(CodAnaAzienda), "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
 
         Dim SNumeroLetto As String = 0
         TrovatoNumero = 0

@@ -29,14 +29,14 @@ Public Class frmImportaFile
             rs.Close()
             If CodAnaAzienda = "" Then
                 ' A further company needs the licence check of Crea Nuova Azienda.
-                rs.Open("SELECT CodiceAz FROM AB_AZIENDE", Base, 1, 1)
+                rs.Open("SELECT CodiceAz FROM AB_AZIENDE", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
                 Dim AltreAziende As Boolean = Not rs.EOF
                 rs.Close()
                 If AltreAziende AndAlso VersioneMultiaziendale() = False Then Scartate += 1 : Continue For
                 SalvaAB_AZIENDE(D("CF"), D("PIVA"), D("Persona"), D("COGNOME"), D("NOME"), D("DENOMINAZIONE"), D("COMUNENASCITA"), D("PRNASCITA"), D("DATANASCITA"), D("SESSO"), D("TEL"), D("EMAIL"), D("RCF"), D("RCODICECARICA"), D("RCOGNOME"), D("RNOME"), D("RSESSO"), D("RDATANASCITA"), D("RCOMUNENASCITA"), D("RPRNASCITA"), D("RCFSOC"), D("INTCF"), D("ABACO"), "")
             End If
 
-            rs.Open("SELECT * FROM AB_MODELLO WHERE ID=0", Base, 1, 3)
+            rs.Open("SELECT * FROM AB_MODELLO WHERE ID=0", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             rs.AddNew()
             For Each C In Tracciato
                 If C.Tabella = "AB_MODELLO" Then rs.Fields(C.Campo).Value = D(C.Campo)

@@ -34,7 +34,7 @@ errore:
         rptcLista.ClearItems()
 
 
-        rsPassaggio.Open("SELECT * FROM AB_AZIENDE ORDER BY CF", Base, 1, 1)
+        rsPassaggio.Open("SELECT * FROM AB_AZIENDE ORDER BY CF", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
         ' Buttons that read SelectedItems(0) are enabled only when AB_AZIENDE has at least one
         ' row.
         If Not rsPassaggio.EOF Then
@@ -121,7 +121,7 @@ errore:
         On Error GoTo errore
 
         Dim rsPassaggio As New ADODB.Recordset
-        rsPassaggio.Open("SELECT CodiceAz FROM AB_AZIENDE", Base, 1, 1)
+        rsPassaggio.Open("SELECT CodiceAz FROM AB_AZIENDE", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
         ' The first company can always be created; any further company only when
         ' VersioneMultiaziendale returns True.
         If Not rsPassaggio.EOF Then

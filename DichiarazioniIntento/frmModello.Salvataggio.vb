@@ -335,13 +335,13 @@ errori:
 
 
         Dim rs As New ADODB.Recordset
-        ' ID "0" marks a new declaration. Opening uses ADO keyset cursor (1) and optimistic
-        ' locking (3) so rows can be added and updated.
+        ' ID "0" marks a new declaration. The keyset cursor with optimistic locking lets rows be
+        ' added and updated.
         If lblID.Text = "0" Then
-            rs.Open("SELECT * FROM AB_MODELLO", Base, 1, 3)
+            rs.Open("SELECT * FROM AB_MODELLO", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             rs.AddNew()
         Else
-            rs.Open("SELECT * FROM AB_MODELLO WHERE ID=" & CLng(lblID.Text) & "", Base, 1, 3)
+            rs.Open("SELECT * FROM AB_MODELLO WHERE ID=" & CLng(lblID.Text) & "", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             ' If the stored ID no longer exists, a new row is added instead of failing, and its
             ' ID is taken below as for a new declaration.
             If rs.EOF Then rs.AddNew() : lblID.Text = "0"

@@ -49,9 +49,8 @@ Public Class frmRicerca
                 rptcListaCerca.ClearItems()
                 Cursor.Current = Cursors.WaitCursor
 
-                ' Quotes in the company code are doubled to keep the SQL literal intact. The
-                ' cursor is keyset (1) and read-only (1).
-                rsTemp.Open("SELECT * FROM [AB_MODELLO] WHERE CodiceAZ='" & Replace(CodAnaAzienda, "'", "''") & "'", Base, 1, 1)
+                ' Quotes in the company code are doubled to keep the SQL literal intact.
+                rsTemp.Open("SELECT * FROM [AB_MODELLO] WHERE CodiceAZ='" & Replace(CodAnaAzienda, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
                 Do While Not rsTemp.EOF
                     rigaGrid = rptcListaCerca.AddItem
                     rigaGrid.BeginEdit()
@@ -148,7 +147,7 @@ Public Class frmRicerca
                 Cursor.Current = Cursors.WaitCursor
 
                 ' The recipient registry is not filtered by company and is sorted by C.F.
-                rsTemp.Open("SELECT * FROM [ANA_DESTINATARI] ORDER BY DESTCF", Base, 1, 1)
+                rsTemp.Open("SELECT * FROM [ANA_DESTINATARI] ORDER BY DESTCF", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
                 Do While Not rsTemp.EOF
                     rigaGrid = rptcListaCerca.AddItem
                     rigaGrid.BeginEdit()

@@ -52,7 +52,7 @@ Public Module Ambiente
             Cmd.Parameters.Append(Cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, V))
         Next
         Esegui = New ADODB.Recordset
-        Esegui.Open(Cmd, , 1, 1)
+        Esegui.Open(Cmd, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
     End Function
 
     ''' <summary>The value of one field of the first row that the query gives (Nothing for no row).</summary>
