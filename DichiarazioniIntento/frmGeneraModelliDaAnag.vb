@@ -483,21 +483,21 @@ ERR_ControllaDati:
     Private Sub ImpostaPrimoNumeroLibero()
         Dim rsDic As New ADODB.Recordset
         rsDic.Open("SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz='" & Replace(basModulo.CodAnaAzienda, "'", "''") & "'", basModulo.Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
-        Dim Variabile As String = 0
-        Dim valore As Integer = 0
+        Dim NumeroLetto As String = 0
+        Dim NumeroMassimo As Integer = 0
         While Not rsDic.EOF
-            ' A null NUMERO keeps the previous value in Variabile, which cannot raise the maximum.
+            ' A null NUMERO keeps the previous value in NumeroLetto, which cannot raise the maximum.
             If Not IsDBNull(rsDic.Fields("NUMERO").Value) Then
-                Variabile = rsDic.Fields("NUMERO").Value
+                NumeroLetto = rsDic.Fields("NUMERO").Value
             End If
-            If IsNumeric(Variabile) = True Then
-                If CInt(Variabile) > valore Then valore = CInt(Variabile)
+            If IsNumeric(NumeroLetto) = True Then
+                If CInt(NumeroLetto) > NumeroMassimo Then NumeroMassimo = CInt(NumeroLetto)
             End If
             rsDic.MoveNext()
         End While
         rsDic.Close()
 
-        txtNUMERO.Text = valore + 1
+        txtNUMERO.Text = NumeroMassimo + 1
     End Sub
 
 End Class

@@ -103,7 +103,7 @@ Errore:
     Private Sub Importa()
         On Error GoTo Errore
         Dim pathSRC As String = My.Application.Info.DirectoryPath & "\"
-        Dim PathDest As String = ""
+        Dim PathCSV As String = ""
         Dim rs As ADODB.Recordset
         Dim buffer As String
 
@@ -128,9 +128,9 @@ Errore:
         If OpenFileDialogCSV.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         Else
-            PathDest = OpenFileDialogCSV.FileName
+            PathCSV = OpenFileDialogCSV.FileName
 
-            Dim success As Boolean = cells.LoadFile(PathDest)
+            Dim success As Boolean = cells.LoadFile(PathCSV)
             If success = False Then
                 MsgBox(cells.LastErrorText, MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
@@ -175,12 +175,12 @@ Errore:
                 ' The tax code and VAT number lose dots, dashes, colons, semicolons and commas
                 ' before truncation. For example, " 12.345.678-901 " becomes "12345678901" (11
                 ' characters).
-                Dato(1) = VBL(TogliSpazi(cells.GetCell(RigaAttuale, 0)), 16) '"1CodiceFiscale;"
-                Dato(2) = VBL(TogliSpazi(cells.GetCell(RigaAttuale, 1)), 11) '"2PartitaIVA;"
-                Dato(3) = UCase(VBL(cells.GetCell(RigaAttuale, 2), 60))  '"3Denominazione;"
-                Dato(4) = UCase(VBL(cells.GetCell(RigaAttuale, 3), 24)) '"4Cognome;"
-                Dato(5) = UCase(VBL(cells.GetCell(RigaAttuale, 4), 20)) '"5SNome;"
-                Dato(6) = UCase(VBL(TogliSpazi(cells.GetCell(RigaAttuale, 5)), 1)) '"6Sesso(M/F)"
+                Dato(1) = Tronca(TogliSpazi(cells.GetCell(RigaAttuale, 0)), 16) '"1CodiceFiscale;"
+                Dato(2) = Tronca(TogliSpazi(cells.GetCell(RigaAttuale, 1)), 11) '"2PartitaIVA;"
+                Dato(3) = UCase(Tronca(cells.GetCell(RigaAttuale, 2), 60))  '"3Denominazione;"
+                Dato(4) = UCase(Tronca(cells.GetCell(RigaAttuale, 3), 24)) '"4Cognome;"
+                Dato(5) = UCase(Tronca(cells.GetCell(RigaAttuale, 4), 20)) '"5SNome;"
+                Dato(6) = UCase(Tronca(TogliSpazi(cells.GetCell(RigaAttuale, 5)), 1)) '"6Sesso(M/F)"
 
                 ' A row with a blank tax code is not stored in ANA_DESTINATARI. When generation is
                 ' on it still gets a declaration, flagged as an anomaly.
@@ -251,8 +251,8 @@ Errore:
     ''' <summary>
     ''' Shorter strings are returned whole.
     ''' </summary>
-    Private Function VBL(vblCampo As String, vblLen As Integer) As String
-        VBL = Microsoft.VisualBasic.Left(vblCampo, vblLen)
+    Private Function Tronca(Campo As String, Lunghezza As Integer) As String
+        Tronca = Microsoft.VisualBasic.Left(Campo, Lunghezza)
     End Function
 
     ''' <summary>

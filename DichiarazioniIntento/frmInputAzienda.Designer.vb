@@ -31,7 +31,7 @@ Partial Class frmInputAzienda
         Me.cmdModAutom = New Janus.Windows.EditControls.UIButton()
         Me.cmdImport = New Janus.Windows.EditControls.UIButton()
         Me.cmdIstruzioni_Ministeriali = New Janus.Windows.EditControls.UIButton()
-        Me.txtImportCEE = New Janus.Windows.EditControls.UIButton()
+        Me.cmdImportaTelematico = New Janus.Windows.EditControls.UIButton()
         Me.cmdTelematico = New Janus.Windows.EditControls.UIButton()
         Me.cmdEliminaAzienda = New Janus.Windows.EditControls.UIButton()
         Me.cmdHelp = New Janus.Windows.EditControls.UIButton()
@@ -96,7 +96,7 @@ Partial Class frmInputAzienda
         Me.UiGroupBox2.Controls.Add(Me.cmdModAutom)
         Me.UiGroupBox2.Controls.Add(Me.cmdImport)
         Me.UiGroupBox2.Controls.Add(Me.cmdIstruzioni_Ministeriali)
-        Me.UiGroupBox2.Controls.Add(Me.txtImportCEE)
+        Me.UiGroupBox2.Controls.Add(Me.cmdImportaTelematico)
         Me.UiGroupBox2.Controls.Add(Me.cmdTelematico)
         Me.UiGroupBox2.Controls.Add(Me.cmdEliminaAzienda)
         Me.UiGroupBox2.Controls.Add(Me.cmdHelp)
@@ -141,18 +141,18 @@ Partial Class frmInputAzienda
         Me.cmdIstruzioni_Ministeriali.ToolTipText = "Istruzioni Ministeriali"
         Me.cmdIstruzioni_Ministeriali.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
         '
-        'txtImportCEE
+        'cmdImportaTelematico
         '
-        Me.txtImportCEE.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.txtImportCEE.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtImportCEE.Image = CType(resources.GetObject("txtImportCEE.Image"), System.Drawing.Image)
-        Me.txtImportCEE.Location = New System.Drawing.Point(147, 70)
-        Me.txtImportCEE.Name = "txtImportCEE"
-        Me.txtImportCEE.Size = New System.Drawing.Size(144, 54)
-        Me.txtImportCEE.TabIndex = 3
-        Me.txtImportCEE.Text = "Importa dichiarazione da File Telematico "
-        Me.txtImportCEE.ToolTipText = "Importa File"
-        Me.txtImportCEE.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
+        Me.cmdImportaTelematico.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.cmdImportaTelematico.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdImportaTelematico.Image = CType(resources.GetObject("cmdImportaTelematico.Image"), System.Drawing.Image)
+        Me.cmdImportaTelematico.Location = New System.Drawing.Point(147, 70)
+        Me.cmdImportaTelematico.Name = "cmdImportaTelematico"
+        Me.cmdImportaTelematico.Size = New System.Drawing.Size(144, 54)
+        Me.cmdImportaTelematico.TabIndex = 3
+        Me.cmdImportaTelematico.Text = "Importa dichiarazione da File Telematico "
+        Me.cmdImportaTelematico.ToolTipText = "Importa File"
+        Me.cmdImportaTelematico.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
         '
         'cmdTelematico
         '
@@ -271,7 +271,7 @@ Partial Class frmInputAzienda
     Friend WithEvents cmdHelp As Janus.Windows.EditControls.UIButton
     Friend WithEvents cmdEliminaAzienda As Janus.Windows.EditControls.UIButton
     Friend WithEvents cmdTelematico As Janus.Windows.EditControls.UIButton
-    Friend WithEvents txtImportCEE As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdImportaTelematico As Janus.Windows.EditControls.UIButton
     Friend WithEvents cmdIstruzioni_Ministeriali As Janus.Windows.EditControls.UIButton
     Friend WithEvents OfficeFormAdorner1 As Janus.Windows.Ribbon.OfficeFormAdorner
     Friend WithEvents cmdModAutom As Janus.Windows.EditControls.UIButton

@@ -170,27 +170,26 @@ errore:
     Private Sub cmdEliminaAzienda_Click(sender As Object, e As EventArgs) Handles cmdEliminaAzienda.Click
         On Error GoTo Errore
         Dim rl As Janus.Windows.GridEX.GridEXRow
-        Dim CFAzienda As String = ""
+        Dim CodiceAzienda As String = ""
         Dim DenominazioneAzienda As String = ""
 
         ' Without rows SelectedItems(0) would fail, so nothing is deleted on an empty list.
         If rptcLista.RecordCount > 0 Then
 
-            CFAzienda = ""
+            CodiceAzienda = ""
             DenominazioneAzienda = ""
 
             rl = rptcLista.SelectedItems(0).GetRow()
-            ' CFAzienda takes the CodiceAz column (cell 2), not the CF column, so both deletes
-            ' below are keyed on CodiceAz.
-            CFAzienda = rl.Cells(2).Value
+            ' Both deletes below are keyed on CodiceAz (cell 2), not on the CF column.
+            CodiceAzienda = rl.Cells(2).Value
             DenominazioneAzienda = rl.Cells(1).Value
 
             If MsgBox("Attenzione! Eliminando l'azienda " & DenominazioneAzienda & " verranno eliminati anche tutti i suoi modelli. Confermi?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Eliminazione archivio azienda") = MsgBoxResult.Yes Then
                 Me.Cursor = Cursors.WaitCursor
                 ' Declarations in AB_MODELLO are deleted before their company row, and single
                 ' quotes are doubled so the code stays a valid SQL literal.
-                Base.Execute("DELETE * FROM AB_MODELLO WHERE CodiceAz='" & Replace(CFAzienda, "'", "''") & "'")
-                Base.Execute("DELETE * FROM AB_AZIENDE WHERE CodiceAz='" & Replace(CFAzienda, "'", "''") & "'")
+                Base.Execute("DELETE * FROM AB_MODELLO WHERE CodiceAz='" & Replace(CodiceAzienda, "'", "''") & "'")
+                Base.Execute("DELETE * FROM AB_AZIENDE WHERE CodiceAz='" & Replace(CodiceAzienda, "'", "''") & "'")
                 CaricaListaAziende()
                 Me.Cursor = Cursors.Default
             End If
@@ -207,8 +206,8 @@ Errore:
 
     Private Sub cmdIstruzioni_Ministeriali_Click(sender As Object, e As EventArgs) Handles cmdIstruzioni_Ministeriali.Click
         ' The PDF is looked up in Modelli\Pagine beside the folder that holds the database file.
-        Dim App_PATH As String = Path.GetDirectoryName(CartellaDtb) + "\Modelli\Pagine\"
-        ApriLink(App_PATH & "Istruzioni_DI_2016.pdf")
+        Dim CartellaPagine As String = Path.GetDirectoryName(CartellaDtb) + "\Modelli\Pagine\"
+        ApriLink(CartellaPagine & "Istruzioni_DI_2016.pdf")
     End Sub
 
     Private Sub cmdHelp_Click(sender As Object, e As EventArgs) Handles cmdHelp.Click
@@ -221,7 +220,7 @@ Errore:
         Me.Dispose()
     End Sub
 
-    Private Sub txtImportCEE_Click(sender As Object, e As EventArgs) Handles txtImportCEE.Click
+    Private Sub cmdImportaTelematico_Click(sender As Object, e As EventArgs) Handles cmdImportaTelematico.Click
         frmImportaFile.ShowDialog()
         ' The list is reloaded because the import may have added companies.
         CaricaListaAziende()

@@ -190,20 +190,20 @@ errGestione:
 
         If Scrivi Then
 
-            Dim RsMissioni As Recordset = New Recordset
-            RsMissioni.Open("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='" & Replace(txtDESTCF.Text, "'", "''") & "'", Base, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+            Dim RsDestinatari As Recordset = New Recordset
+            RsDestinatari.Open("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='" & Replace(txtDESTCF.Text, "'", "''") & "'", Base, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             ' A row with the same tax code is overwritten. Otherwise a new row is added.
-            Scrivi = RsMissioni.EOF
-            If Scrivi Then RsMissioni.AddNew()
-            RsMissioni.Fields("DESTCF").Value = txtDESTCF.Text
-            RsMissioni.Fields("DESTPIVA").Value = txtDESTPIVA.Text
-            RsMissioni.Fields("DESTCOGNOME").Value = txtDESTCOGNOME.Text
-            RsMissioni.Fields("DESTNOME").Value = txtDESTNOME.Text
-            RsMissioni.Fields("DESTDENOMINAZIONE").Value = txtDESTDENOMINAZIONE.Text
-            RsMissioni.Fields("DESTSESSO").Value = cmbDESTSESSO.SelectedValue
+            Scrivi = RsDestinatari.EOF
+            If Scrivi Then RsDestinatari.AddNew()
+            RsDestinatari.Fields("DESTCF").Value = txtDESTCF.Text
+            RsDestinatari.Fields("DESTPIVA").Value = txtDESTPIVA.Text
+            RsDestinatari.Fields("DESTCOGNOME").Value = txtDESTCOGNOME.Text
+            RsDestinatari.Fields("DESTNOME").Value = txtDESTNOME.Text
+            RsDestinatari.Fields("DESTDENOMINAZIONE").Value = txtDESTDENOMINAZIONE.Text
+            RsDestinatari.Fields("DESTSESSO").Value = cmbDESTSESSO.SelectedValue
 
-            RsMissioni.Update()
-            RsMissioni.Close()
+            RsDestinatari.Update()
+            RsDestinatari.Close()
 
         End If
 
@@ -261,7 +261,7 @@ errGestione:
     End Sub
 
     Private Sub cmdHelp_Click(sender As Object, e As EventArgs) Handles cmdHelp.Click
-        frmRicerca.CortruisciRicerca("Destinatari", "")
+        frmRicerca.CostruisciRicerca("Destinatari", "")
         frmRicerca.ShowDialog()
         ' An empty result means nothing was picked, so the tax code stays as it was.
         If RisultatoRicerca <> "" Then

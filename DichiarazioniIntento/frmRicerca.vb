@@ -4,7 +4,7 @@ Imports RegistrazioneDI2016
 
 Public Class frmRicerca
     Dim TabellaRicerca As String
-    Private Sub txtFiltroContatti_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltro.TextChanged
+    Private Sub txtFiltro_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltro.TextChanged
         ' Filters on the hidden "fulltext" column, which both layouts add, so the free text
         ' matches any visible field of a row.
         rptcListaCerca.RootTable.FilterCondition = New GridEXFilterCondition(rptcListaCerca.RootTable.Columns.Item("fulltext"), ConditionOperator.Contains, txtFiltro.Text)
@@ -14,7 +14,7 @@ Public Class frmRicerca
     ''' Fills the grid for "Modelli" or "Destinatari". Any other table name leaves the grid
     ''' unchanged.
     ''' </summary>
-    Public Sub CortruisciRicerca(ByVal cTabellaRicerca As String, Optional ByVal cParametro As String = "")
+    Public Sub CostruisciRicerca(ByVal cTabellaRicerca As String, Optional ByVal cParametro As String = "")
         Dim rsTemp As New ADODB.Recordset
         Dim rigaGrid As Janus.Windows.GridEX.GridEXRow
         Dim I As Integer
@@ -197,7 +197,7 @@ Public Class frmRicerca
         End Select
     End Sub
 
-    Private Sub rptcLista_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles rptcListaCerca.RowDoubleClick
+    Private Sub rptcListaCerca_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles rptcListaCerca.RowDoubleClick
         With rptcListaCerca
             If .RowCount = 0 Then Exit Sub
             ' Cell 0 holds the key given back to the caller: the model ID for "Modelli", the C.F.

@@ -319,7 +319,7 @@ Errore:
 
     End Sub
 
-    Private Sub rptcLista_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles rptcListaModelli.RowDoubleClick
+    Private Sub rptcListaModelli_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles rptcListaModelli.RowDoubleClick
         Dim rptcListaTemp As Janus.Windows.GridEX.GridEX = Me.rptcListaModelli
         If rptcListaTemp.RowCount = 0 Then Exit Sub
 

@@ -45,7 +45,7 @@ Public Class clsStampaModello
     ''' Returns False when a template page is missing, and then no page is created. Idc is sent as
     ''' an integer parameter, so it must be numeric text.
     ''' </summary>
-    Public Function IniziaStampa(ByVal Path As String, ByVal Idc As String, ByVal ConnnessioneVista As String, ByVal CodiceAzienda As String) As Boolean
+    Public Function IniziaStampa(ByVal Path As String, ByVal Idc As String, ByVal ConnessioneVista As String, ByVal CodiceAzienda As String) As Boolean
         ' Any error goes to GestioneERRORE. Unless it returns "N", execution resumes at the next
         ' statement, so a field that fails to read keeps its earlier value in Dato.
         On Error GoTo Errore
@@ -57,7 +57,7 @@ Public Class clsStampaModello
         Dim RsL As ADODB.Recordset = New ADODB.Recordset
         PDFPrincipale = Nothing
         PathModelli = Path
-        ApriDataBase(ConnnessioneVista)
+        ApriDataBase(ConnessioneVista)
 
         FrmL.lstvLista.Items.Clear()
 
@@ -488,10 +488,10 @@ Errore:
         PDFP.ShowTextAt(306, 476, Dato(55))
         PDFP.ShowTextAt(225, 505, Dato(56))
 
-        Dim Lat, Decimali As String
+        Dim Interi, Decimali As String
         Dim Pos As Int16
 
-        Lat = ""
+        Interi = ""
         Decimali = ""
         ' The amount is split at its first comma. "100,11" gives "100" and "11", "100" gives "100"
         ' and "00", and "100,5" gives "100" and "5". A value using a dot, like "100.5", has no
@@ -500,29 +500,29 @@ Errore:
         If Len(Dato(57)) > 0 Then
             Pos = InStr(1, Dato(57), ",")
             If Pos > 0 Then
-                Lat = Mid(Dato(57), 1, Pos - 1)
+                Interi = Mid(Dato(57), 1, Pos - 1)
                 Decimali = Mid(Dato(57), Pos + 1, 2)
             Else
-                Lat = Dato(57)
+                Interi = Dato(57)
                 Decimali = "00"
             End If
         End If
-        PDFP.ShowTextAt(270, 543, FormattaADestra(Lat, 15, 0))
+        PDFP.ShowTextAt(270, 543, FormattaADestra(Interi, 15, 0))
         PDFP.ShowTextAt(354, 543, Decimali)
 
-        Lat = ""
+        Interi = ""
         Decimali = ""
         If Len(Dato(58)) > 0 Then
             Pos = InStr(1, Dato(58), ",")
             If Pos > 0 Then
-                Lat = Mid(Dato(58), 1, Pos - 1)
+                Interi = Mid(Dato(58), 1, Pos - 1)
                 Decimali = Mid(Dato(58), Pos + 1, 2)
             Else
-                Lat = Dato(58)
+                Interi = Dato(58)
                 Decimali = "00"
             End If
         End If
-        PDFP.ShowTextAt(270, 568, FormattaADestra(Lat, 15, 0))
+        PDFP.ShowTextAt(270, 568, FormattaADestra(Interi, 15, 0))
         PDFP.ShowTextAt(354, 568, Decimali)
 
 

@@ -134,7 +134,7 @@ Public Class frmSceltaModelloTests
 
     Private Shared Function Cerca(Azione As Action(Of frmRicerca)) As String
         Dim Ricerca As New frmRicerca
-        Ricerca.CortruisciRicerca("Destinatari")
+        Ricerca.CostruisciRicerca("Destinatari")
         RisultatoRicerca = "?"
         Rispondi(New Action(Of Form)(Sub(F) Azione(CType(F, frmRicerca))))
         Ricerca.ShowDialog()
@@ -170,7 +170,7 @@ Public Class frmSceltaModelloTests
         NuovoArchivio()
         Dichiarazioni()
         Dim Ricerca As New frmRicerca
-        Ricerca.CortruisciRicerca("Modelli")
+        Ricerca.CostruisciRicerca("Modelli")
         Ricerca.Show()
         Dim G = Ricerca.rptcListaCerca
         Assert.Equal({"1", "2", "3"}, Righe(G, "ID"))
