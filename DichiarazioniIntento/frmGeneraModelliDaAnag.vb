@@ -24,7 +24,6 @@ Public Class frmGeneraModelliDaAnag
     ''' cmdGenera_Click come from this table.
     ''' </summary>
     Private Sub RiempiListaAna()
-        Dim adoDAAna As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter
         Dim adoWAna As DataSet = New DataSet
         Dim rsAna As ADODB.Recordset
         Dim sSQL As String
@@ -206,7 +205,7 @@ Public Class frmGeneraModelliDaAnag
         End If
         rsModello.Fields("INVIATO").Value = False
         rsModello.Fields("NUMERO").Value = NRdic
-        rsModello.Fields("ANNO").Value = 2016L
+        rsModello.Fields("ANNO").Value = 2016
         rsModello.Fields("INTEGRATIVA").Value = False
         rsModello.Fields("PROTOCOLLO1").Value = ""
         rsModello.Fields("PROTOCOLLO2").Value = ""
@@ -448,14 +447,12 @@ ERR_ControllaDati:
     Private Sub txtFiltro_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltro.TextChanged
         Dim FilterCondition1 As Janus.Windows.GridEX.GridEXFilterCondition = New Janus.Windows.GridEX.GridEXFilterCondition()
         Dim FilterCombinedCondition As Janus.Windows.GridEX.GridEXFilterCondition = New Janus.Windows.GridEX.GridEXFilterCondition()
-        Dim ComparisonOperatorFirst As Janus.Windows.GridEX.ConditionOperator
         Dim J As Short
-        ComparisonOperatorFirst = Janus.Windows.GridEX.ConditionOperator.Contains
         Dim Primo As Boolean = True
         ' Builds one filter that keeps rows where any column contains the typed text. The first
         ' condition is added without an operator, and the rest are joined with Or.
         For J = 0 To rptcListaAna.RootTable.Columns.Count - 1
-            FilterCondition1 = New Janus.Windows.GridEX.GridEXFilterCondition(rptcListaAna.RootTable.Columns(J), ComparisonOperatorFirst, txtFiltro.Text)
+            FilterCondition1 = New Janus.Windows.GridEX.GridEXFilterCondition(rptcListaAna.RootTable.Columns(J), Janus.Windows.GridEX.ConditionOperator.Contains, txtFiltro.Text)
             If Primo = True Then
                 FilterCombinedCondition.AddCondition(FilterCondition1)
                 Primo = False

@@ -45,9 +45,7 @@ errori:
 
     Private Sub SalvaDatiAnagrafici()
         On Error GoTo errori
-        Dim CODICECARICA1 As [String] = ""
-        Dim CodSocieta As String = "0"
-        Dim TIPO As String = "A"
+        Dim CODICECARICA1 As String = ""
         ' Without a representative tax code only the charge, surname, name and company code are
         ' blanked; sex and birth details are saved as entered.
         If Trim(txtRCF.Text) = "" Then

@@ -11,7 +11,7 @@ Public Class frmImportaCSV
         Dim RagioneSociale As String
 
         ' Single quotes are doubled so the code stays a valid SQL string literal.
-        rs.Open("SELECT * FROM AB_AZIENDE WHERE CodiceAz='" & Replace(CStr(CodAnaAzienda), "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
+        rs.Open("SELECT * FROM AB_AZIENDE WHERE CodiceAz='" & Replace(CodAnaAzienda, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
 
         RagioneSociale = ""
         If rs.EOF = False Then
@@ -49,7 +49,7 @@ Public Class frmImportaCSV
 
         ' This literal year is also written by GeneraDichiarazione as ANNO, used for the period
         ' defaults and enforced by ControllaDati. All of these must stay in step.
-        lblANNODICHIARAZIONE.Text = CStr(2016L)
+        lblANNODICHIARAZIONE.Text = "2016"
 
         ImpostaPrimoNumeroLibero() ' 20160513
     End Sub
@@ -102,20 +102,16 @@ Errore:
 
     Private Sub Importa()
         On Error GoTo Errore
-        Dim pathSRC As String = My.Application.Info.DirectoryPath & "\"
         Dim PathCSV As String = ""
         Dim rs As ADODB.Recordset
-        Dim buffer As String
 
         Dim cells As Chilkat.Csv
-        Dim NumR As Long
         Dim RigaAttuale As Long
         Dim PrevisteCelle As Integer
         Dim NrModello As Long = Me.txtNUMERO.Value
 
         Dim NrRighe As Long
         Dim NrColonne As Long
-        Dim RigaSoloCorrente As Long
 
         cells = New Chilkat.Csv()
         ' Set this before LoadFile so the header row is taken as column names rather than data.
@@ -139,15 +135,11 @@ Errore:
             Me.Enabled = False
             Me.UseWaitCursor = True
 
-            If optTipoImport2.Checked Then
-            End If
-
             ' Panel 0 is lblAzienda, so the company name is replaced by this status text during
             ' the import.
             UiStatusBar.Panels(0).Text = "Importazioni dati ... Attendere."
 
             NrRighe = cells.NumRows
-            RigaSoloCorrente = 0
             NrColonne = cells.NumColumns
             PrevisteCelle = 6
 
@@ -168,8 +160,6 @@ Errore:
             UiStatusBar.Panels(1).ProgressBarMinValue = 0
             UiStatusBar.Panels(1).ProgressBarValue = 0
 
-            NumR = 0
-            buffer = "0"
             For RigaAttuale = 0 To NrRighe - 1
                 Dato(0) = "1"
                 ' The tax code and VAT number lose dots, dashes, colons, semicolons and commas
@@ -189,7 +179,7 @@ Errore:
                     ' Records are matched on DESTCF. An existing record is overwritten and a
                     ' missing one is added, so when a tax code appears twice in the file, the last
                     ' row's values remain.
-                    rs.Open("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='" & Replace(CStr(Dato(1)), "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+                    rs.Open("SELECT * FROM ANA_DESTINATARI WHERE DESTCF='" & Replace(Dato(1), "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     If rs.EOF = True Then rs.AddNew()
                     rs.Fields("DESTCF").Value = Dato(1)
                     rs.Fields("DESTPIVA").Value = Dato(2)
@@ -284,9 +274,9 @@ Errore:
             txtIMPFINOACONCORRENZA.Value = 0
             txtIMPFINOACONCORRENZA.Enabled = False
             ' An empty period defaults to the whole declaration year.
-            If txtPERIODODA.Text = "" Then txtPERIODODA.Text = "01/01/" & 2016L
+            If txtPERIODODA.Text = "" Then txtPERIODODA.Text = "01/01/2016"
             txtPERIODODA.Enabled = True
-            If txtPERIODOA.Text = "" Then txtPERIODOA.Text = "31/12/" & 2016L
+            If txtPERIODOA.Text = "" Then txtPERIODOA.Text = "31/12/2016"
             txtPERIODOA.Enabled = True
         End If
     End Sub
@@ -336,7 +326,7 @@ Errore:
         End If
         rs.Fields("INVIATO").Value = False
         rs.Fields("NUMERO").Value = NRdic
-        rs.Fields("ANNO").Value = 2016L
+        rs.Fields("ANNO").Value = 2016
         rs.Fields("INTEGRATIVA").Value = False
         rs.Fields("PROTOCOLLO1").Value = ""
         rs.Fields("PROTOCOLLO2").Value = ""
@@ -436,7 +426,7 @@ Errore:
                     Exit Function
                 End If
                 ' Both period bounds must fall inside the declaration year.
-                If Year(txtPERIODODA.Text) <> 2016L Then
+                If Year(txtPERIODODA.Text) <> 2016 Then
                     MsgBox("La data di inzio periodo non è compresa nell'anno della dichiarazione.", MsgBoxStyle.Exclamation, "Controllo")
                     txtPERIODODA.Focus()
                     ControllaDati = False
@@ -452,7 +442,7 @@ Errore:
                     ControllaDati = False
                     Exit Function
                 End If
-                If Year(txtPERIODOA.Text) <> 2016L Then
+                If Year(txtPERIODOA.Text) <> 2016 Then
                     MsgBox("La data di fine periodo non è compresa nell'anno della dichiarazione.", MsgBoxStyle.Exclamation, "Controllo")
                     txtPERIODOA.Focus()
                     ControllaDati = False
@@ -584,7 +574,7 @@ Errore:
         Dim TrovatoNumero As Integer
 
         Dim rs As New ADODB.Recordset
-        rs.Open("SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz='" & Replace(CStr(CodAnaAzienda), "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
+        rs.Open("SELECT NUMERO FROM AB_MODELLO WHERE CodiceAz='" & Replace(CodAnaAzienda, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
 
         Dim SNumeroLetto As String = 0
         TrovatoNumero = 0

@@ -25,7 +25,6 @@ errore:
     Private Sub CaricaListaAziende()
         On Error GoTo errore
         Dim rsPassaggio As New ADODB.Recordset
-        Dim rsPassaggio2 As New ADODB.Recordset
         Dim rl As Janus.Windows.GridEX.GridEXRow
 
 

@@ -65,7 +65,6 @@ Partial Public Class frmModello
                         Cursor.Current = Cursors.WaitCursor
 
                         Dim oModPDF As DllStampaModello.clsStampaModello
-                        oModPDF = New DllStampaModello.clsStampaModello
 
                         Cursor.Current = Cursors.WaitCursor
 
@@ -300,9 +299,9 @@ errGestione:
             txtIMPFINOACONCORRENZA.Value = 0
             txtIMPFINOACONCORRENZA.Enabled = False
             ' Defaults are applied only to empty fields, so dates already entered are kept.
-            If txtPERIODODA.Text = "" Then txtPERIODODA.Text = "01/01/" & 2016L
+            If txtPERIODODA.Text = "" Then txtPERIODODA.Text = "01/01/2016"
             txtPERIODODA.Enabled = True
-            If txtPERIODOA.Text = "" Then txtPERIODOA.Text = "31/12/" & 2016L
+            If txtPERIODOA.Text = "" Then txtPERIODOA.Text = "31/12/2016"
             txtPERIODOA.Enabled = True
         End If
     End Sub

@@ -25,12 +25,10 @@ Partial Public Class frmModello
         Dim WHERE_NUMERO As String
 
         Dim RS As Recordset
-        Dim rs2 As Recordset
   
         WHERE_NUMERO = " WHERE ID=" & rmID & ""
 
         RS = New ADODB.Recordset
-        rs2 = New ADODB.Recordset
 
         Cursor.Current = Cursors.WaitCursor
 

@@ -1,6 +1,3 @@
-Imports System.Runtime.InteropServices.Marshal
-Imports Microsoft.VisualBasic.FileIO
-
 Partial Public Class frmModello
     Inherits System.Windows.Forms.Form
 

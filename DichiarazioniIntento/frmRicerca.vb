@@ -70,7 +70,7 @@ Public Class frmRicerca
                         rigaGrid.Cells(2).Value = rsTemp.Fields.Item("ANNO").Value
                     Else
                         ' A null year is shown as 2016.
-                        rigaGrid.Cells(2).Value = 2016L
+                        rigaGrid.Cells(2).Value = 2016
                     End If
 
                     If Not IsDBNull(rsTemp.Fields.Item("DESTCF").Value) Then

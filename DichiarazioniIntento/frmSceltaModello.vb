@@ -280,14 +280,11 @@ Errore:
         Dim CAnd As New Janus.Windows.GridEX.GridEXFilterCondition
         Dim PrimaVolta As Boolean
         Dim i As Short
-        Dim ColIndex As Short
 
         PrimaVolta = True
 
         For i = 0 To Me.rptcListaModelli.RootTable.Columns.Count - 1
-            ColIndex = i
-
-            CAdd = New Janus.Windows.GridEX.GridEXFilterCondition(Me.rptcListaModelli.RootTable.Columns(ColIndex), Janus.Windows.GridEX.ConditionOperator.BeginsWith, Me.txtFiltro.Text)
+            CAdd = New Janus.Windows.GridEX.GridEXFilterCondition(Me.rptcListaModelli.RootTable.Columns(i), Janus.Windows.GridEX.ConditionOperator.BeginsWith, Me.txtFiltro.Text)
 
             If PrimaVolta = True Then
                 CAnd.AddCondition(CAdd)
@@ -320,8 +317,7 @@ Errore:
     End Sub
 
     Private Sub rptcListaModelli_RowDoubleClick(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles rptcListaModelli.RowDoubleClick
-        Dim rptcListaTemp As Janus.Windows.GridEX.GridEX = Me.rptcListaModelli
-        If rptcListaTemp.RowCount = 0 Then Exit Sub
+        If Me.rptcListaModelli.RowCount = 0 Then Exit Sub
 
         ' The chosen ID goes to RisultatoRicerca. cmdNuovo also closes with OK but leaves
         ' RisultatoRicerca empty.
@@ -365,7 +361,7 @@ Errore:
             Exit Sub
         End If
 
-        Dim oStampaModello As New DllStampaModello.clsStampaModello
+        Dim oStampaModello As DllStampaModello.clsStampaModello
 
         Dim PercorsoModelliPagine As String
         ' GetDirectoryName drops the last path element, so a CartellaDtb of "C:\A\B" gives

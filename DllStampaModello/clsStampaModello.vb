@@ -358,7 +358,6 @@ Errore:
         FilePDFTemp = Replace(FilePDFTemp, "\", "")
         FilePDFTemp = Replace(FilePDFTemp, ":", "")
         FilePDFTemp = Replace(FilePDFTemp, ".", "")
-        FilePDFTemp = Replace(FilePDFTemp, ".", "")
         FilePDFTemp = Replace(FilePDFTemp, " ", "")
         FilePDFTemp = Trim(FilePDFTemp) & "PDF00.pdf"
         FilePDFTemp = StrTmp & "\" & FilePDFTemp
