@@ -239,7 +239,7 @@ Partial Class frmGeneraModelliDaAnag
         rptcListaAna_DesignTimeLayout.LayoutString = resources.GetString("rptcListaAna_DesignTimeLayout.LayoutString")
         Me.rptcListaAna.DesignTimeLayout = rptcListaAna_DesignTimeLayout
         Me.rptcListaAna.DynamicFiltering = True
-        Me.rptcListaAna.EnterKeyBehavior = Janus.Windows.GridEX.EnterKeyBehavior.ControlEnter
+        Me.rptcListaAna.EnterKeyBehavior = Janus.Windows.GridEX.EnterKeyBehavior.None
         Me.rptcListaAna.FilterRowButtonStyle = Janus.Windows.GridEX.FilterRowButtonStyle.ConditionOperatorDropDown
         Me.rptcListaAna.FilterRowUpdateMode = Janus.Windows.GridEX.FilterRowUpdateMode.WhenValueChanges
         Me.rptcListaAna.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
@@ -874,7 +874,7 @@ Partial Class frmGeneraModelliDaAnag
         Me.txtNUMERO.Text = "1"
         Me.txtNUMERO.TextAlignment = Janus.Windows.GridEX.TextAlignment.Far
         Me.txtNUMERO.Value = 1
-        Me.txtNUMERO.ValueType = Janus.Windows.GridEX.NumericEditValueType.[Long]
+        Me.txtNUMERO.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int64
         Me.txtNUMERO.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'frmGeneraModelliDaAnag

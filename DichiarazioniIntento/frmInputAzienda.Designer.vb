@@ -59,7 +59,7 @@ Partial Class frmInputAzienda
         Me.UiGroupBox1.Size = New System.Drawing.Size(640, 277)
         Me.UiGroupBox1.TabIndex = 0
         Me.UiGroupBox1.Text = "Selezione Azienda Dichiarante"
-        Me.UiGroupBox1.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.OfficeXP
+        Me.UiGroupBox1.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2003
         '
         'rptcLista
         '
@@ -76,7 +76,7 @@ Partial Class frmInputAzienda
         Me.rptcLista.Dock = System.Windows.Forms.DockStyle.Fill
         Me.rptcLista.DynamicFiltering = True
         Me.rptcLista.EnterKeyBehavior = Janus.Windows.GridEX.EnterKeyBehavior.NextCell
-        Me.rptcLista.FilterRowButtonStyle = Janus.Windows.GridEX.FilterRowButtonStyle.ConditionalOperatorDropDown
+        Me.rptcLista.FilterRowButtonStyle = Janus.Windows.GridEX.FilterRowButtonStyle.ConditionOperatorDropDown
         Me.rptcLista.FilterRowUpdateMode = Janus.Windows.GridEX.FilterRowUpdateMode.WhenValueChanges
         Me.rptcLista.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
         Me.rptcLista.GroupByBoxVisible = False
@@ -107,7 +107,7 @@ Partial Class frmInputAzienda
         Me.UiGroupBox2.Name = "UiGroupBox2"
         Me.UiGroupBox2.Size = New System.Drawing.Size(640, 135)
         Me.UiGroupBox2.TabIndex = 1
-        Me.UiGroupBox2.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.OfficeXP
+        Me.UiGroupBox2.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2003
         '
         'cmdModAutom
         '

@@ -87,7 +87,7 @@ Partial Class frmRicerca
         Me.rptcListaCerca.DesignTimeLayout = rptcListaCerca_DesignTimeLayout
         Me.rptcListaCerca.Dock = System.Windows.Forms.DockStyle.Fill
         Me.rptcListaCerca.DynamicFiltering = True
-        Me.rptcListaCerca.EnterKeyBehavior = Janus.Windows.GridEX.EnterKeyBehavior.MoveToNextColumnOrBeginEdit
+        Me.rptcListaCerca.EnterKeyBehavior = Janus.Windows.GridEX.EnterKeyBehavior.NextCell
         Me.rptcListaCerca.FilterRowButtonStyle = Janus.Windows.GridEX.FilterRowButtonStyle.ConditionOperatorDropDown
         Me.rptcListaCerca.FilterRowUpdateMode = Janus.Windows.GridEX.FilterRowUpdateMode.WhenValueChanges
         Me.rptcListaCerca.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)

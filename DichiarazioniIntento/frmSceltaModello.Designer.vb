@@ -53,7 +53,7 @@ Partial Class frmSceltaModello
         'OfficeFormAdorner1
         '
         Me.OfficeFormAdorner1.Form = Me
-        Me.OfficeFormAdorner1.VisualStyle = Janus.Windows.Ribbon.VisualStyle.Office2003
+        Me.OfficeFormAdorner1.VisualStyle = Janus.Windows.Ribbon.VisualStyle.Office2010
         '
         'rptcListaModelli
         '
@@ -69,7 +69,7 @@ Partial Class frmSceltaModello
         RptcListaModelli_DesignTimeLayout.LayoutString = resources.GetString("rptcListaModelli_DesignTimeLayout.LayoutString")
         Me.rptcListaModelli.DesignTimeLayout = RptcListaModelli_DesignTimeLayout
         Me.rptcListaModelli.DynamicFiltering = True
-        Me.rptcListaModelli.EnterKeyBehavior = Janus.Windows.GridEX.EnterKeyBehavior.Default
+        Me.rptcListaModelli.EnterKeyBehavior = Janus.Windows.GridEX.EnterKeyBehavior.NextRow
         Me.rptcListaModelli.FilterRowButtonStyle = Janus.Windows.GridEX.FilterRowButtonStyle.ConditionOperatorDropDown
         Me.rptcListaModelli.FilterRowUpdateMode = Janus.Windows.GridEX.FilterRowUpdateMode.WhenValueChanges
         Me.rptcListaModelli.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
@@ -200,7 +200,7 @@ Partial Class frmSceltaModello
         '
         Me.printDocument.CardColumnsPerPage = 7
         Me.printDocument.ExpandFarColumn = False
-        Me.printDocument.FitColumns = Janus.Windows.GridEX.FitColumnsMode.[True]
+        Me.printDocument.FitColumns = Janus.Windows.GridEX.FitColumnsMode.SizingColumns
         Me.printDocument.GridEX = Me.rptcListaModelli
         '
         'JanusSuperTip1

@@ -298,11 +298,11 @@ Errore:
 
     Private Sub chkAttivaFiltro_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAttivaFiltro.CheckedChanged
         If chkAttivaFiltro.Checked = True Then
-            Me.rptcListaModelli.FilterMode = Janus.Windows.GridEX.FilterMode.Advanced
+            Me.rptcListaModelli.FilterMode = Janus.Windows.GridEX.FilterMode.Automatic
             Me.rptcListaModelli.FilterRowButtonStyle = Janus.Windows.GridEX.FilterRowButtonStyle.ConditionOperatorDropDown
         Else
             Me.rptcListaModelli.FilterMode = Janus.Windows.GridEX.FilterMode.None
-            Me.rptcListaModelli.FilterRowButtonStyle = Janus.Windows.GridEX.FilterRowButtonStyle.NoButton
+            Me.rptcListaModelli.FilterRowButtonStyle = Janus.Windows.GridEX.FilterRowButtonStyle.None
         End If
     End Sub
 

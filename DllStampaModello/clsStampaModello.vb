@@ -419,7 +419,7 @@ Errore:
 
         PDFP.Open(PathModelli & "\2.pdf", "")
         ' Lucida Console at size 8 is used for every value on this page.
-        Fnt = PDFP.AddFont("Lucida Console", False, False, False, False, fontCharset.fontCharsetDEFAULTCHARSET)
+        Fnt = PDFP.AddFont("Lucida Console", False, False, False, False, fontCharset.fcDefault)
         PDFP.UseFont(Fnt, 8)
 
         ' Coordinates match the layout of 2.pdf and must change if the template changes.
@@ -553,7 +553,7 @@ Errore:
         PDFP.SetLicenseData("QualaVia", "YOUR-LICENSE-KEY")
 
         PDFP.Open(PathModelli & "\3.pdf", "")
-        Fnt = PDFP.AddFont("Lucida Console", False, False, False, False, fontCharset.fontCharsetDEFAULTCHARSET)
+        Fnt = PDFP.AddFont("Lucida Console", False, False, False, False, fontCharset.fcDefault)
         PDFP.UseFont(Fnt, 8)
 
         ' Coordinates match the layout of 3.pdf.

@@ -255,7 +255,7 @@ Namespace Janus.Windows.GridEX.EditControls
                 Decimal.TryParse(Text, NumberStyles.Number, CultureInfo.CurrentCulture, d)
                 Select Case ValueType
                     Case NumericEditValueType.Int32 : Return CInt(Math.Truncate(d))
-                    Case NumericEditValueType.Long : Return CLng(Math.Truncate(d))
+                    Case NumericEditValueType.Int64 : Return CLng(Math.Truncate(d))
                     Case Else : Return d
                 End Select
             End Get

@@ -22,23 +22,19 @@ Namespace Janus.Windows.GridEX
     End Enum
 
     Public Enum EnterKeyBehavior
-        [Default]
-        ControlEnter
-        MoveToNextColumnOrBeginEdit
+        None
         NextCell
+        NextRow
     End Enum
 
     Public Enum FilterMode
         None
         Automatic
-        Advanced
     End Enum
 
     Public Enum FilterRowButtonStyle
         None
-        NoButton
         ConditionOperatorDropDown
-        ConditionalOperatorDropDown
     End Enum
 
     Public Enum FilterRowUpdateMode
@@ -46,8 +42,7 @@ Namespace Janus.Windows.GridEX
     End Enum
 
     Public Enum FitColumnsMode
-        [False]
-        [True]
+        SizingColumns
     End Enum
 
     Public Enum HideSelection
@@ -63,7 +58,7 @@ Namespace Janus.Windows.GridEX
     Public Enum NumericEditValueType
         [Decimal]
         Int32
-        [Long]
+        Int64
     End Enum
 
     Public Enum RowCheckState

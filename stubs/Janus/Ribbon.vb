@@ -5,7 +5,6 @@ Imports Janus.Windows.Common
 Namespace Janus.Windows.Ribbon
 
     Public Enum VisualStyle
-        Office2003
         Office2007
         Office2010
     End Enum

@@ -39,7 +39,6 @@ Namespace Janus.Windows.UI.Dock
     Public Enum PanelVisualStyle
         Office2003
         Office2007
-        OfficeXP
     End Enum
 
 End Namespace
@@ -111,7 +110,7 @@ End Namespace
 Namespace Janus.Windows.UI.StatusBar
 
     Public Enum StatusBarPanelType
-        Text
+        Item
         ProgressBar
     End Enum
 

@@ -5,7 +5,7 @@ Imports PdfSharp.Pdf
 Imports PdfSharp.Pdf.IO
 
 Public Enum fontCharset
-    fontCharsetDEFAULTCHARSET = 1
+    fcDefault = 1
 End Enum
 
 Public Class PDFDocument4
