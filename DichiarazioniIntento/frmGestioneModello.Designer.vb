@@ -36,9 +36,9 @@ Partial Class frmGestioneModello
         Me.UiGroupBox2 = New Janus.Windows.EditControls.UIGroupBox
         Me.txtPIVA = New Janus.Windows.GridEX.EditControls.EditBox
         Me.Label2 = New System.Windows.Forms.Label
-        Me.grpPerosnaGiuridica = New Janus.Windows.EditControls.UIGroupBox
+        Me.grpPersonaGiuridica = New Janus.Windows.EditControls.UIGroupBox
         Me.txtDENOMINAZIONE = New Janus.Windows.GridEX.EditControls.EditBox
-        Me.grpPerosnaFisica = New Janus.Windows.EditControls.UIGroupBox
+        Me.grpPersonaFisica = New Janus.Windows.EditControls.UIGroupBox
         Me.Label11 = New System.Windows.Forms.Label
         Me.txtPRNASCITA = New Janus.Windows.GridEX.EditControls.EditBox
         Me.txtDATANASCITA = New Janus.Windows.GridEX.EditControls.MaskedEditBox
@@ -88,10 +88,10 @@ Partial Class frmGestioneModello
         Me.UiGroupBox1.SuspendLayout()
         CType(Me.UiGroupBox2, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.UiGroupBox2.SuspendLayout()
-        CType(Me.grpPerosnaGiuridica, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.grpPerosnaGiuridica.SuspendLayout()
-        CType(Me.grpPerosnaFisica, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.grpPerosnaFisica.SuspendLayout()
+        CType(Me.grpPersonaGiuridica, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpPersonaGiuridica.SuspendLayout()
+        CType(Me.grpPersonaFisica, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grpPersonaFisica.SuspendLayout()
         CType(Me.UiGroupBox3, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.UiGroupBox3.SuspendLayout()
         CType(Me.UiGroupBox5, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -127,8 +127,8 @@ Partial Class frmGestioneModello
         '
         Me.UiGroupBox2.Controls.Add(Me.txtPIVA)
         Me.UiGroupBox2.Controls.Add(Me.Label2)
-        Me.UiGroupBox2.Controls.Add(Me.grpPerosnaGiuridica)
-        Me.UiGroupBox2.Controls.Add(Me.grpPerosnaFisica)
+        Me.UiGroupBox2.Controls.Add(Me.grpPersonaGiuridica)
+        Me.UiGroupBox2.Controls.Add(Me.grpPersonaFisica)
         Me.UiGroupBox2.Controls.Add(Me.optPersona2)
         Me.UiGroupBox2.Controls.Add(Me.optPersona1)
         Me.UiGroupBox2.Controls.Add(Me.txtCF)
@@ -159,15 +159,15 @@ Partial Class frmGestioneModello
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "Partita IVA"
         '
-        'grpPerosnaGiuridica
+        'grpPersonaGiuridica
         '
-        Me.grpPerosnaGiuridica.Controls.Add(Me.txtDENOMINAZIONE)
-        Me.grpPerosnaGiuridica.Location = New System.Drawing.Point(6, 65)
-        Me.grpPerosnaGiuridica.Name = "grpPerosnaGiuridica"
-        Me.grpPerosnaGiuridica.Size = New System.Drawing.Size(615, 50)
-        Me.grpPerosnaGiuridica.TabIndex = 6
-        Me.grpPerosnaGiuridica.Text = "Denominazione/Ragione Sociale:"
-        Me.grpPerosnaGiuridica.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2003
+        Me.grpPersonaGiuridica.Controls.Add(Me.txtDENOMINAZIONE)
+        Me.grpPersonaGiuridica.Location = New System.Drawing.Point(6, 65)
+        Me.grpPersonaGiuridica.Name = "grpPersonaGiuridica"
+        Me.grpPersonaGiuridica.Size = New System.Drawing.Size(615, 50)
+        Me.grpPersonaGiuridica.TabIndex = 6
+        Me.grpPersonaGiuridica.Text = "Denominazione/Ragione Sociale:"
+        Me.grpPersonaGiuridica.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2003
         '
         'txtDENOMINAZIONE
         '
@@ -179,26 +179,26 @@ Partial Class frmGestioneModello
         Me.txtDENOMINAZIONE.TabIndex = 0
         Me.txtDENOMINAZIONE.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
-        'grpPerosnaFisica
+        'grpPersonaFisica
         '
-        Me.grpPerosnaFisica.Controls.Add(Me.Label11)
-        Me.grpPerosnaFisica.Controls.Add(Me.txtPRNASCITA)
-        Me.grpPerosnaFisica.Controls.Add(Me.txtDATANASCITA)
-        Me.grpPerosnaFisica.Controls.Add(Me.Label4)
-        Me.grpPerosnaFisica.Controls.Add(Me.Label8)
-        Me.grpPerosnaFisica.Controls.Add(Me.Label9)
-        Me.grpPerosnaFisica.Controls.Add(Me.Label6)
-        Me.grpPerosnaFisica.Controls.Add(Me.Label7)
-        Me.grpPerosnaFisica.Controls.Add(Me.cmbSESSO)
-        Me.grpPerosnaFisica.Controls.Add(Me.txtNOME)
-        Me.grpPerosnaFisica.Controls.Add(Me.txtCOMUNENASCITA)
-        Me.grpPerosnaFisica.Controls.Add(Me.txtCOGNOME)
-        Me.grpPerosnaFisica.Location = New System.Drawing.Point(6, 121)
-        Me.grpPerosnaFisica.Name = "grpPerosnaFisica"
-        Me.grpPerosnaFisica.Size = New System.Drawing.Size(615, 100)
-        Me.grpPerosnaFisica.TabIndex = 7
-        Me.grpPerosnaFisica.Text = "Persona Fisica"
-        Me.grpPerosnaFisica.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2003
+        Me.grpPersonaFisica.Controls.Add(Me.Label11)
+        Me.grpPersonaFisica.Controls.Add(Me.txtPRNASCITA)
+        Me.grpPersonaFisica.Controls.Add(Me.txtDATANASCITA)
+        Me.grpPersonaFisica.Controls.Add(Me.Label4)
+        Me.grpPersonaFisica.Controls.Add(Me.Label8)
+        Me.grpPersonaFisica.Controls.Add(Me.Label9)
+        Me.grpPersonaFisica.Controls.Add(Me.Label6)
+        Me.grpPersonaFisica.Controls.Add(Me.Label7)
+        Me.grpPersonaFisica.Controls.Add(Me.cmbSESSO)
+        Me.grpPersonaFisica.Controls.Add(Me.txtNOME)
+        Me.grpPersonaFisica.Controls.Add(Me.txtCOMUNENASCITA)
+        Me.grpPersonaFisica.Controls.Add(Me.txtCOGNOME)
+        Me.grpPersonaFisica.Location = New System.Drawing.Point(6, 121)
+        Me.grpPersonaFisica.Name = "grpPersonaFisica"
+        Me.grpPersonaFisica.Size = New System.Drawing.Size(615, 100)
+        Me.grpPersonaFisica.TabIndex = 7
+        Me.grpPersonaFisica.Text = "Persona Fisica"
+        Me.grpPersonaFisica.VisualStyle = Janus.Windows.UI.Dock.PanelVisualStyle.Office2003
         '
         'Label11
         '
@@ -703,12 +703,12 @@ Partial Class frmGestioneModello
         CType(Me.UiGroupBox2, System.ComponentModel.ISupportInitialize).EndInit()
         Me.UiGroupBox2.ResumeLayout(False)
         Me.UiGroupBox2.PerformLayout()
-        CType(Me.grpPerosnaGiuridica, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.grpPerosnaGiuridica.ResumeLayout(False)
-        Me.grpPerosnaGiuridica.PerformLayout()
-        CType(Me.grpPerosnaFisica, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.grpPerosnaFisica.ResumeLayout(False)
-        Me.grpPerosnaFisica.PerformLayout()
+        CType(Me.grpPersonaGiuridica, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpPersonaGiuridica.ResumeLayout(False)
+        Me.grpPersonaGiuridica.PerformLayout()
+        CType(Me.grpPersonaFisica, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grpPersonaFisica.ResumeLayout(False)
+        Me.grpPersonaFisica.PerformLayout()
         CType(Me.UiGroupBox3, System.ComponentModel.ISupportInitialize).EndInit()
         Me.UiGroupBox3.ResumeLayout(False)
         Me.UiGroupBox3.PerformLayout()
@@ -729,9 +729,9 @@ Partial Class frmGestioneModello
     Friend WithEvents txtRCF As Janus.Windows.GridEX.EditControls.EditBox
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents UiGroupBox2 As Janus.Windows.EditControls.UIGroupBox
-    Friend WithEvents grpPerosnaGiuridica As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents grpPersonaGiuridica As Janus.Windows.EditControls.UIGroupBox
     Friend WithEvents txtDENOMINAZIONE As Janus.Windows.GridEX.EditControls.EditBox
-    Friend WithEvents grpPerosnaFisica As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents grpPersonaFisica As Janus.Windows.EditControls.UIGroupBox
     Friend WithEvents txtNOME As Janus.Windows.GridEX.EditControls.EditBox
     Friend WithEvents txtCOGNOME As Janus.Windows.GridEX.EditControls.EditBox
     Friend WithEvents optPersona2 As Janus.Windows.EditControls.UIRadioButton

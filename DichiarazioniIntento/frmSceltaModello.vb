@@ -209,30 +209,30 @@ Errore:
             nuovaRiga.Item("NUMERO") = rsTemp.Fields("NUMERO").Value
             nuovaRiga.Item("DESTCF") = rsTemp.Fields("DESTCF").Value
             nuovaRiga.Item("DESTPIVA") = rsTemp.Fields("DESTPIVA").Value
-            Dim DestinazioneDenomAZ As String
-            DestinazioneDenomAZ = ""
+            Dim DenominazioneDestinatario As String
+            DenominazioneDestinatario = ""
             If IsDBNull(rsTemp.Fields("DESTCOGNOME").Value) = False Then
-                DestinazioneDenomAZ = rsTemp.Fields("DESTCOGNOME").Value
+                DenominazioneDestinatario = rsTemp.Fields("DESTCOGNOME").Value
             Else
-                DestinazioneDenomAZ = ""
+                DenominazioneDestinatario = ""
             End If
 
             If IsDBNull(rsTemp.Fields("DESTNOME").Value) = False Then
-                DestinazioneDenomAZ = Trim(DestinazioneDenomAZ & " " & rsTemp.Fields("DESTNOME").Value)
+                DenominazioneDestinatario = Trim(DenominazioneDestinatario & " " & rsTemp.Fields("DESTNOME").Value)
             End If
 
             ' Surname and name are joined with a space and trimmed: surname "X" and name "Y" give
             ' "X Y", surname "X" alone gives "X". Only when both are missing or blank is
             ' DESTDENOMINAZIONE used.
-            If Trim(DestinazioneDenomAZ) = "" Then
+            If Trim(DenominazioneDestinatario) = "" Then
                 If IsDBNull(rsTemp.Fields("DESTDENOMINAZIONE").Value) = False Then
-                    DestinazioneDenomAZ = rsTemp.Fields("DESTDENOMINAZIONE").Value
+                    DenominazioneDestinatario = rsTemp.Fields("DESTDENOMINAZIONE").Value
                 Else
-                    DestinazioneDenomAZ = ""
+                    DenominazioneDestinatario = ""
                 End If
             End If
 
-            nuovaRiga.Item("DESTDENOMINAZIONE") = DestinazioneDenomAZ
+            nuovaRiga.Item("DESTDENOMINAZIONE") = DenominazioneDestinatario
             nuovaRiga.Item("DATACREAZIONE") = rsTemp.Fields("DATACREAZIONEMOD").Value
             nuovaRiga.Item("INVIATO") = rsTemp.Fields("INVIATO").Value
             nuovaRiga.Item("DOGANA") = rsTemp.Fields("DOGANA").Value

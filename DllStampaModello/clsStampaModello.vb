@@ -272,14 +272,12 @@ Errore:
         Dim ApriFile As Process = New Process()
         Dim Pag As Int32
         Dim strPercorso As String
-        Dim nomeFilePrincipale As String
         Dim nomeFilePrincipaleSalvataggio As String
 
         Dim CartellaDesktop As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
 
         Pag = 1
         strPercorso = ""
-        nomeFilePrincipale = NomeFile
         If Len(NomeFile) = 0 Then
             NomeFile = CartellaDesktop & "\Modello_DI_2016.pdf"
         Else
